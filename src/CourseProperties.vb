@@ -272,14 +272,14 @@ Public Class CourseProperties
                         ' the stored path. A missing file or a wrong extension leaves the text as
                         ' typed so it can be corrected.
                         .Text = oldpath
-                    ElseIf Not desciptguid = SubKey Then 'if the guid's don't match
+                    ElseIf Not LCase(desciptguid) = LCase(SubKey) Then 'if the guid's don't match
                         MsgBox("You are trying to install a new course, please select the same course, or use the course install feature.", MsgBoxStyle.Critical)
                         FilePathPic.Image = icon2
                         FilePathLabel.ForeColor = icon2color
                         updated = False
                         .Text = oldpath
                     Else
-                        UpdateCourseInfo(SubKey, "FileName", .Text)
+                        UpdateCourseInfo(SubKey, "Filename", .Text)
                         ' The display name is taken from the new file's header, not kept from the
                         ' old entry.
                         UpdateCourseInfo(SubKey, "Name", descripname)

@@ -136,7 +136,7 @@ Public Class GetRegInfo
                     GUIDStr = String.Join(",", CType(CourseReqGUIDS, String()))
                     ' InStr matches SubKey anywhere in the comma-joined text, not only as a whole
                     ' element.
-                    If InStr(GUIDStr, SubKey) > 0 Then
+                    If InStr(LCase(GUIDStr), LCase(SubKey)) > 0 Then
                         ' This course requires the subkey
                         CoursesUsed &= GetCourseInfo(CoursesInstalled(Counter), "Name")
                         ' The tab is left out only after the last installed course. If that course
@@ -274,9 +274,9 @@ Public Class GetRegInfo
             Dim NewKey As Microsoft.Win32.RegistryKey
             NewKey = Registry.LocalMachine.CreateSubKey(CourseRegKey & SubKey)
 
-            NewKey.SetValue("FileName", FileName, RegistryValueKind.String)
+            NewKey.SetValue("Filename", FileName, RegistryValueKind.String)
             NewKey.SetValue("Flag", Flag, RegistryValueKind.String)
-            NewKey.SetValue("InHouse", InHouse, RegistryValueKind.DWord)
+            NewKey.SetValue("inHouse", InHouse, RegistryValueKind.DWord)
             NewKey.SetValue("Logo", Logo, RegistryValueKind.String)
             NewKey.SetValue("Name", Name, RegistryValueKind.String)
             NewKey.SetValue("Picture", Picture, RegistryValueKind.String)
@@ -401,7 +401,7 @@ Public Class GetRegInfo
             Dim NewKey As Microsoft.Win32.RegistryKey
             NewKey = Registry.LocalMachine.CreateSubKey(LibraryRegKey & SubKey)
 
-            NewKey.SetValue("FileName", FileName, RegistryValueKind.String)
+            NewKey.SetValue("Filename", FileName, RegistryValueKind.String)
             NewKey.SetValue("Name", Name, RegistryValueKind.String)
             NewKey.SetValue("inHouse", 0, RegistryValueKind.DWord)
             NewKey.Flush()

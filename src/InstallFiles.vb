@@ -47,7 +47,7 @@ Class InstallFiles
 
     Private Shared Function GetLibInstallPath(ByVal Libraryname As String) As String
         Dim InstallPath As String = Nothing
-        If My.Settings.AskTargetDir = True Or My.Settings.DefaultLibInstDir Is Nothing Then
+        If My.Settings.AskTargetDir = True Or My.Settings.DefaultLibInstDir = "" Then
             Dim selectdir As SelectFolder = My.Forms.SelectFolder
             selectdir.Text = "Select a Folder to Install " & Libraryname
             selectdir.SelectFolderLabel.Text = My.Forms.SelectFolder.Text
@@ -55,7 +55,7 @@ Class InstallFiles
             selectdir.DedicatedFolder.Text = "Install Libraries in Dedicated Sub-Folder - Recommended"
             selectdir.Usethisdir.Checked = True
             selectdir.DedicatedFolder.Checked = My.Settings.InstallLibsSubFldr
-            If My.Settings.DefaultLibInstDir IsNot Nothing Then selectdir.SelectedPath.Text = My.Settings.DefaultLibInstDir
+            If My.Settings.DefaultLibInstDir <> "" Then selectdir.SelectedPath.Text = My.Settings.DefaultLibInstDir
             If selectdir.ShowDialog = Windows.Forms.DialogResult.OK Then
                 InstallPath = selectdir.SelectedPath.Text
                 If selectdir.Usethisdir.Checked = True Then My.Settings.DefaultLibInstDir = InstallPath
@@ -63,7 +63,7 @@ Class InstallFiles
             End If
             selectdir = Nothing
         Else
-            If My.Settings.DefaultLibInstDir IsNot Nothing Then
+            If My.Settings.DefaultLibInstDir <> "" Then
                 InstallPath = My.Settings.DefaultLibInstDir
             Else
                 InstallPath = My.Computer.FileSystem.SpecialDirectories.MyDocuments
@@ -165,21 +165,21 @@ Class InstallFiles
 
     Private Shared Function GetCourseInstallPath(ByVal Coursename As String) As String
         Dim InstallPath As String = Nothing
-        If My.Settings.AskTargetDir = True Or My.Settings.DefaultInstDir Is Nothing Then
+        If My.Settings.AskTargetDir = True Or My.Settings.DefaultInstDir = "" Then
             Dim selectdir As SelectFolder = My.Forms.SelectFolder
             selectdir.Text = "Select a Folder to Install " & Coursename
             selectdir.SelectFolderLabel.Text = My.Forms.SelectFolder.Text
             selectdir.Usethisdir.Text = "Always use this folder to install EA SPORTS Files (*.tcr, *.tcl)"
             selectdir.Usethisdir.Checked = True
             selectdir.DedicatedFolder.Visible = False
-            If My.Settings.DefaultInstDir IsNot Nothing Then selectdir.SelectedPath.Text = My.Settings.DefaultInstDir
+            If My.Settings.DefaultInstDir <> "" Then selectdir.SelectedPath.Text = My.Settings.DefaultInstDir
             If selectdir.ShowDialog = Windows.Forms.DialogResult.OK Then
                 InstallPath = selectdir.SelectedPath.Text
                 If selectdir.Usethisdir.Checked = True Then My.Settings.DefaultInstDir = InstallPath
             End If
             selectdir = Nothing
         Else
-            If My.Settings.DefaultInstDir IsNot Nothing Then
+            If My.Settings.DefaultInstDir <> "" Then
                 InstallPath = My.Settings.DefaultInstDir
             Else
                 InstallPath = My.Computer.FileSystem.SpecialDirectories.MyDocuments

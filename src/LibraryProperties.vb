@@ -111,7 +111,7 @@ Public Class LibraryProperties
             returnedLibGUID = ReadFiles.GetCourseGUID(FilePath.Text)
         End If
         ' compare returned container GUID to reg key GUID
-        If SubKey <> returnedLibGUID And returnedLibGUID IsNot Nothing Then
+        If LCase(SubKey) <> LCase(returnedLibGUID) And returnedLibGUID IsNot Nothing Then
             MsgBox("You are trying to install a new library, please select the same library, or use the library install feature.", MsgBoxStyle.Critical)
             ' Restoring the registry path raises TextChanged again, and that pass disables Apply.
             FilePath.Text = LibraryFilePath
@@ -171,16 +171,15 @@ Public Class LibraryProperties
                         FilePath.Text = CType(LibraryFilePath, String)
                     Else
                         ''' Check for Library GUID
-                        If LibGUID <> SubKey Then
+                        If LCase(LibGUID) <> LCase(SubKey) Then
                             MsgBox("You are trying to install a new library, please select the same library, or use the library install feature.", MsgBoxStyle.Critical)
                             FilePathPic.Image = CType(errormsgImage, Image)
                             FilePathLabel.ForeColor = CType(errormsgColor, Color)
                             rtnValue = CType(False, String)
                             FilePath.Text = CType(LibraryFilePath, String)
                         Else
-                            ' Registry value names are case-insensitive, so "FileName" updates the
-                            ' same value that is read as "Filename".
-                            GetRegInfo.UpdateLibraryInfo(SubKey, "FileName", .Text)
+                            ' The value is written under the same name it is read by, "Filename".
+                            GetRegInfo.UpdateLibraryInfo(SubKey, "Filename", .Text)
                             GetRegInfo.UpdateLibraryInfo(SubKey, "Name", LibName)
                             FilePathPic.Image = Nothing
                             FilePathLabel.ForeColor = SystemColors.ControlText
