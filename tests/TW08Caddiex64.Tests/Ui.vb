@@ -7,7 +7,7 @@
 Friend Module Ui
     Private Const GameKey As String = "SOFTWARE\Wow6432Node\EA Sports\Tiger Woods PGA TOUR 08\"
     Private UiThread As Threading.Thread
-    Private Marshaller As Control
+    Private Marshaller As Form
     Private Answering As Boolean
     ''' <summary>The texts of the message boxes shown, in order.</summary>
     Public ReadOnly Messages As New List(Of String)
@@ -16,6 +16,8 @@ Friend Module Ui
     ''' <summary>The folder SelectFolder answers with; Nothing cancels it.</summary>
     Public FolderToPick As String
     Public SelectFolderShown As Integer
+    ''' <summary>The files the next file picker answers with; Nothing cancels it.</summary>
+    Public FilesToPick As String()
     Public Work As String
 
     ''' <summary>
@@ -26,6 +28,7 @@ Friend Module Ui
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If Not f Is Marshaller Then f.Close()
                 Next
+                Marshaller.Activate()
             End Sub)
         Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Wow6432Node\EA Sports", False)
         TW08Caddiex64.My.MySettings.Default.Reset()
@@ -34,6 +37,7 @@ Friend Module Ui
         Answers.Clear()
         FolderToPick = Nothing
         SelectFolderShown = 0
+        FilesToPick = Nothing
         Work = IO.Path.Combine(IO.Path.GetTempPath(), "tw08test-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(Work)
     End Sub
@@ -49,7 +53,7 @@ Friend Module Ui
     ''' Application.Exit ended.
     ''' </summary>
     Public Sub Run(ByVal action As Action)
-        If UiThread Is Nothing OrElse Not UiThread.IsAlive Then StartUiThread()
+        If UiThread Is Nothing OrElse Not UiThread.IsAlive OrElse Marshaller.IsDisposed Then StartUiThread()
         Dim failure As Exception = Nothing
         Marshaller.Invoke(Sub()
                               Try
@@ -64,8 +68,10 @@ Friend Module Ui
     Private Sub StartUiThread()
         Dim ready As New Threading.ManualResetEvent(False)
         UiThread = New Threading.Thread(Sub()
-                                            Marshaller = New Form With {.ShowInTaskbar = False}
-                                            Dim handle = Marshaller.Handle
+                                            ' Shown off screen and active between tests, so a dialog shown next is
+                                            ' owned by it and not by a form an earlier test disposed.
+                                            Marshaller = New Form With {.ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual, .Location = New Drawing.Point(-3000, -3000)}
+                                            Marshaller.Show()
                                             Dim timer As New Timer With {.Interval = 50}
                                             AddHandler timer.Tick, AddressOf AnswerDialogs
                                             timer.Start()
@@ -82,6 +88,9 @@ Friend Module Ui
         If Answering Then Return
         Answering = True
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            ' Mono's finalizer of an undisposed form lays out its owner, which throws once an
+            ' Application.Exit in an earlier test has disposed that owner.
+            GC.SuppressFinalize(f)
             If Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
@@ -90,6 +99,18 @@ Friend Module Ui
                 SelectFolderShown += 1
                 DirectCast(f, SelectFolder).SelectedPath.Text = FolderToPick
                 f.DialogResult = If(FolderToPick Is Nothing, DialogResult.Cancel, DialogResult.OK)
+            ElseIf f.GetType().Name = "DialogForm" Then
+                Dim picker = TryCast(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), FileDialog)
+                If picker IsNot Nothing Then
+                    ' Types the names in the picker's file name box and presses its Open button.
+                    Dim field = Function(name As String) DirectCast(GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(picker), Control)
+                    If FilesToPick Is Nothing Then
+                        DirectCast(field("cancelButton"), Button).PerformClick()
+                    Else
+                        field("fileNameComboBox").Text = String.Join(" ", FilesToPick.Select(Function(n) ControlChars.Quote & n & ControlChars.Quote))
+                        DirectCast(field("openSaveButton"), Button).PerformClick()
+                    End If
+                End If
             End If
         Next
         Answering = False
