@@ -139,13 +139,10 @@ Public Class GetRegInfo
                     If InStr(LCase(GUIDStr), LCase(SubKey)) > 0 Then
                         ' This course requires the subkey
                         CoursesUsed &= GetCourseInfo(CoursesInstalled(Counter), "Name")
-                        ' The tab is left out only after the last installed course. If that course
-                        ' does not match, the text ends in a tab, and Split adds an empty element.
-                        ' For example, with courses A, B and C where only A matches, the text is
-                        ' "NameA" & vbTab and the result is {"NameA", ""}.
-                        If Counter < Max Then
-                            CoursesUsed &= vbTab
-                        End If
+                        ' Every name ends in a tab, so Split adds an empty last element, which
+                        ' LibraryProperties leaves out. With courses A, B and C where only A
+                        ' matches, the text is "NameA" & vbTab and the result is {"NameA", ""}.
+                        CoursesUsed &= vbTab
                     End If
                 Next
                 ' CoursesUsed stays Nothing when no course matched, so the result is Nothing

@@ -28,6 +28,7 @@ Friend Module Ui
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If Not f Is Marshaller Then f.Close()
                 Next
+                TW08Caddiex64.My.MyProject.Forms.CourseList = Nothing
                 Marshaller.Activate()
             End Sub)
         Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Wow6432Node\EA Sports", False)
