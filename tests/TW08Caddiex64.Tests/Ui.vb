@@ -172,6 +172,6 @@ Friend Module Ui
     End Function
 
     Public Function GuidOf(ByVal n As Integer) As String
-        Return "{" & n.ToString("X8") & "-2222-3333-4444-555555555555}"
+        Return "{" & n.ToString("X8") & "-ABCD-EF01-2345-6789ABCDEF01}"
     End Function
 End Module
