@@ -47,6 +47,8 @@ Public Class CompressCourse
         ' fields start empty otherwise.
         Dim courseIniFile As String = courseFolder & "\" & courseName & ".ini"
         Dim courseClsFile As String = courseFolder & "\cls\cls.tbf"
+        ' INIFile_TextChanged checks the INI's name against this label, so it is set first.
+        CoursenameLabel.Text = courseName
         TCX_Path.Text = courseFolder
         Filename.Text = courseFile
         Logo.Text = courseLogo
@@ -62,7 +64,6 @@ Public Class CompressCourse
             CLSFile.Text = courseClsFile
         End If
         Me.Text = "Compress " & courseName & " - Powered by ZalriNo.com"
-        CoursenameLabel.Text = courseName
         courseListSelectedItem = Nothing
         courseName = Nothing
         courseLogo = Nothing
