@@ -65,7 +65,7 @@ Public Class MyLibraries
         username = Replace(Me.TextBox1.Text, " ", "%20")
         password = Me.TextBox2.Text
         myArray = GetRegInfo.GetLibraries
-        libraries = String.Join(",", myArray)
+        libraries = String.Join(",", CType(myArray, String()))
 
 
         requestUrl = "http://www.zalrino.com/mylibraries.asp"
