@@ -577,6 +577,8 @@ Public Class CourseProperties
             ' Clear removes the columns as well as the rows. LoadReqLibs adds both columns again
             ' on every call, so without this a reload after Apply would show duplicate headers.
             ListView1.Clear()
+            ' Clear keeps the sort order, and LoadReqLibs must fill the rows unsorted.
+            ListView1.Sorting = Windows.Forms.SortOrder.None
             '</PurgeForm>
             LoadForm()
         Else

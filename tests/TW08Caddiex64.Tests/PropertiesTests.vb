@@ -29,14 +29,16 @@ Public Class PropertiesTests
         Run(Sub()
                 Dim form As New CourseProperties()
                 form.Show()
-                Dim rows = form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text & "=" & r.SubItems(1).Text)
-                Assert.Equal({"Oak Lib=False", "Pines Lib=True"}, rows.OrderBy(Function(r) r))
+                Dim rows = Function() form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text & "=" & r.SubItems(1).Text & "=" & (r.BackColor = Drawing.Color.Pink))
+                Assert.Equal({"Oak Lib=False=True", "Pines Lib=True=False"}, rows())
                 Assert.Null(form.FilePathPic.Image)
                 Assert.False(form.ApplyButton.Enabled)
                 form.FilePath.Text = copy
                 Assert.True(form.ApplyButton.Enabled)
                 form.ApplyButton.PerformClick()
                 Assert.False(form.ApplyButton.Enabled)
+                ' Apply reloads the form, and each row keeps its own install state.
+                Assert.Equal({"Oak Lib=False=True", "Pines Lib=True=False"}, rows())
                 form.OKBtn.PerformClick()
             End Sub)
         Assert.Empty(Messages)
