@@ -22,7 +22,9 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateSplashScreen()
-            Me.SplashScreen = Global.TW08Caddiex64.SplashScreen1
+            ' Its own instance, as on Windows where the splash runs on a thread of its own, so it
+            ' stays up for MinimumSplashScreenDisplayTime after CourseList's Load.
+            Me.SplashScreen = New Global.TW08Caddiex64.SplashScreen1()
         End Sub
     End Class
 End Namespace
