@@ -57,7 +57,7 @@ Public Class InstallTests
         Assert.True(IO.File.Exists(IO.Path.Combine(FolderToPick, "Pines Lib", "PinesLib.tcl")))
 
         Settings.InstallLibsSubFldr = False
-        InstallFiles.InstallLibrary(MakeGameFile(IO.Path.Combine(Work, "dl", "OakLib.tcl"), GuidOf(8), "Oak Lib"))
+        Run(Sub() InstallFiles.InstallLibrary(MakeGameFile(IO.Path.Combine(Work, "dl", "OakLib.tcl"), GuidOf(8), "Oak Lib")))
         ' The folder chosen the first time is used again without asking.
         Assert.Equal(1, SelectFolderShown)
         Assert.Equal(FolderToPick & "\OakLib.tcl", RegValue("Libraries", GuidOf(8), "Filename"))

@@ -9,6 +9,7 @@ Friend Module Ui
     Private UiThread As Threading.Thread
     Private Marshaller As Form
     Private Answering As Boolean
+    Private ReadOnly KeptForms As New HashSet(Of Form)
     ''' <summary>The texts of the message boxes shown, in order.</summary>
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Answers for the next message boxes; No when empty.</summary>
@@ -89,8 +90,9 @@ Friend Module Ui
         If Answering Then Return
         Answering = True
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            ' Mono's finalizer of an undisposed form lays out its owner, which throws once an
-            ' Application.Exit in an earlier test has disposed that owner.
+            ' Every form stays referenced, so no form or control the program leaves undisposed is
+            ' finalized: Mono's finalizers call X from their own thread, racing the UI thread.
+            KeptForms.Add(f)
             GC.SuppressFinalize(f)
             If Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
