@@ -18,7 +18,7 @@ passed=0; failed=0
 for t in "${tests[@]}"; do
   for try in 1 2 3; do
     scratch=$(mktemp -d)
-    MONO_REGISTRY_PATH="$scratch/registry" HOME="$scratch/home" mono "$runner" tests/TW08Caddiex64.Tests/bin/Release/net48/TW08Caddiex64.Tests.dll \
+    TMPDIR="$scratch" MONO_REGISTRY_PATH="$scratch/registry" HOME="$scratch/home" mono "$runner" tests/TW08Caddiex64.Tests/bin/Release/net48/TW08Caddiex64.Tests.dll \
       -method "TW08Caddiex64.Tests.$t" -parallel none -noappdomain -nologo > "$scratch/log" 2>&1
     # A display that refused the connection ran nothing: try again.
     grep -q "Could not open display" "$scratch/log" || break
