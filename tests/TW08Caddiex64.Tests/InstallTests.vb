@@ -91,7 +91,7 @@ Public Class InstallTests
         Assert.Equal("cls.ini", IO.File.ReadAllText(IO.Path.Combine(folder, "cls", "cls.ini")))
         Assert.Equal("Pines Lib", RegValue("Libraries", GuidOf(7), "Name"))
         Assert.True(IO.File.Exists(CStr(RegValue("Libraries", GuidOf(7), "Filename"))))
-        Assert.Equal(folder.Replace(Work, "") , CStr(RegValue("Courses", GuidOf(1), "Flag")).Replace(Work, "").Replace("\flag.dds", "").Replace("\", "/"))
+        Assert.Equal(Settings.DefaultInstDir & "\Pines Course\flag.dds", RegValue("Courses", GuidOf(1), "Flag"))
         ' The library was installed before the course, so nothing is reported missing.
         Assert.DoesNotContain(Messages, Function(m) m.StartsWith("You are missing"))
     End Sub
