@@ -204,6 +204,7 @@ Public Class CourseList
         Else
             Me.Show() 'Show CourseList
         End If
+        ShowInstallDialog.Dispose() 'Release the hidden dialog, so it is never finalized
     End Sub
 
     ''' <summary>
@@ -264,6 +265,7 @@ Public Class CourseList
         Else
             Me.Show() 'Show CourseList
         End If
+        ShowInstallDialog.Dispose() 'Release the hidden dialog, so it is never finalized
     End Sub
 
     Private Sub InstallCourseBTN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstallCourseBTN.Click
@@ -276,6 +278,7 @@ Public Class CourseList
         Else
             Me.Show() 'Show CourseList
         End If
+        ShowInstallDialog.Dispose() 'Release the hidden dialog, so it is never finalized
     End Sub
 
     Private Sub LibraryListBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LibraryListBox.SelectedIndexChanged

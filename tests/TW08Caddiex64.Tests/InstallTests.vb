@@ -25,6 +25,24 @@ Public Class InstallTests
     End Sub
 
     <Fact>
+    Public Sub EveryInstallEntryPointDisposesItsDialog()
+        Fresh()
+        Run(Sub()
+                Dim main = MainWindow()
+                main.Show()
+                main.InstallCourseBTN.PerformClick()
+                main.Button12.PerformClick()
+                main.ExitToolStripMenuItem.PerformClick()
+                Assert.True(main.Visible)
+            End Sub)
+        ' A dialog left undisposed is finalized after the lists' GC.Collect, which ends the program
+        ' under Mono.
+        Dim dialogs = KeptForms.OfType(Of InstallDialog)().ToList()
+        Assert.Equal(3, dialogs.Count)
+        Assert.All(dialogs, Sub(d) Assert.True(d.IsDisposed))
+    End Sub
+
+    <Fact>
     Public Sub CourseFileGivenOnTheCommandLineIsInstalledWithDefaults()
         Fresh()
         FolderToPick = IO.Path.Combine(Work, "Courses")

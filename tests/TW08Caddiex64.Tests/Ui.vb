@@ -9,7 +9,8 @@ Friend Module Ui
     Private UiThread As Threading.Thread
     Private Marshaller As Form
     Private Answering As Boolean
-    Private ReadOnly KeptForms As New HashSet(Of Form)
+    ''' <summary>Every form the program has opened.</summary>
+    Public ReadOnly KeptForms As New HashSet(Of Form)
     ''' <summary>The texts of the message boxes shown, in order.</summary>
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Answers for the next message boxes; No when empty.</summary>
