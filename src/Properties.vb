@@ -85,6 +85,7 @@ Public Class Properties
             .AskTargetDir = AskTargetDir.CheckState
             .InstallLibsSubFldr = InstallLibsSubFldr.CheckState
             .SaveSettings = SaveSettings.CheckState
+            My.Application.SaveMySettingsOnExit = .SaveSettings
             .UseDefaultFlag = UseDefaultFlag.CheckState
             .UseLogoMissing = UseLogoMissing.CheckState
             .UseSplashMissing = UseSplashMissing.CheckState

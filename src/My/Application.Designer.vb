@@ -11,13 +11,13 @@ Namespace My
             MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
             Me.IsSingleInstance = False
             Me.EnableVisualStyles = True
-            Me.SaveMySettingsOnExit = True
             Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
         End Sub
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.TW08Caddiex64.CourseList
+            Me.SaveMySettingsOnExit = Global.TW08Caddiex64.My.MySettings.Default.SaveSettings
         End Sub
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _

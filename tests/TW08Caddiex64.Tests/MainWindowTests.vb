@@ -43,4 +43,20 @@ Public Class MainWindowTests
                 Assert.True(main.UninstallCourse.Visible)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SettingsAreSavedAtExitOnlyWhenTheirBoxIsTicked()
+        Fresh()
+        TW08Caddiex64.My.MySettings.Default.SaveSettings = False
+        Run(Sub()
+                Dim app = TW08Caddiex64.My.MyProject.Application
+                app.GetType().GetMethod("OnCreateMainForm", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(app, Nothing)
+                Assert.False(app.SaveMySettingsOnExit)
+                Dim options As New TW08Caddiex64.Properties()
+                options.Show()
+                options.SaveSettings.Checked = True
+                options.SaveBtn.PerformClick()
+                Assert.True(app.SaveMySettingsOnExit)
+            End Sub)
+    End Sub
 End Class
