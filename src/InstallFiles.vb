@@ -54,8 +54,9 @@ Class InstallFiles
             selectdir.Usethisdir.Text = "Always use this folder to install EA SPORTS Files (*.tcr, *.tcl)"
             selectdir.DedicatedFolder.Text = "Install Libraries in Dedicated Sub-Folder - Recommended"
             selectdir.Usethisdir.Checked = True
+            selectdir.DedicatedFolder.Visible = True
             selectdir.DedicatedFolder.Checked = My.Settings.InstallLibsSubFldr
-            If My.Settings.DefaultLibInstDir <> "" Then selectdir.SelectedPath.Text = My.Settings.DefaultLibInstDir
+            selectdir.SelectedPath.Text = My.Settings.DefaultLibInstDir
             If selectdir.ShowDialog = Windows.Forms.DialogResult.OK Then
                 InstallPath = selectdir.SelectedPath.Text
                 If selectdir.Usethisdir.Checked = True Then My.Settings.DefaultLibInstDir = InstallPath
@@ -172,7 +173,7 @@ Class InstallFiles
             selectdir.Usethisdir.Text = "Always use this folder to install EA SPORTS Files (*.tcr, *.tcl)"
             selectdir.Usethisdir.Checked = True
             selectdir.DedicatedFolder.Visible = False
-            If My.Settings.DefaultInstDir <> "" Then selectdir.SelectedPath.Text = My.Settings.DefaultInstDir
+            selectdir.SelectedPath.Text = My.Settings.DefaultInstDir
             If selectdir.ShowDialog = Windows.Forms.DialogResult.OK Then
                 InstallPath = selectdir.SelectedPath.Text
                 If selectdir.Usethisdir.Checked = True Then My.Settings.DefaultInstDir = InstallPath

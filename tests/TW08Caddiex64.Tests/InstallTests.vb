@@ -50,7 +50,7 @@ Public Class InstallTests
         SetCommandLine(course)
         Run(Sub() MainWindow().Show())
         ' No folder was set, so the program asked for one and keeps it for the next install.
-        Assert.Equal(1, SelectFolderShown)
+        Assert.Equal(1, FolderQuestions.Count)
         Assert.Equal(FolderToPick, Settings.DefaultInstDir)
         Dim folder = IO.Path.Combine(FolderToPick, "Pines Course")
         For Each name In {"Pines.tcr", "flag.dds", "logo.dds", "splash.dds", "course.txt"}
@@ -77,8 +77,26 @@ Public Class InstallTests
         Settings.InstallLibsSubFldr = False
         Run(Sub() InstallFiles.InstallLibrary(MakeGameFile(IO.Path.Combine(Work, "dl", "OakLib.tcl"), GuidOf(8), "Oak Lib")))
         ' The folder chosen the first time is used again without asking.
-        Assert.Equal(1, SelectFolderShown)
+        Assert.Equal(1, FolderQuestions.Count)
         Assert.Equal(FolderToPick & "\OakLib.tcl", RegValue("Libraries", GuidOf(8), "Filename"))
+    End Sub
+
+    <Fact>
+    Public Sub EachFolderQuestionOpensWithTheFolderSavedForItsOwnKind()
+        Fresh()
+        Dim courses = IO.Path.Combine(Work, "Courses")
+        Dim libraries = IO.Path.Combine(Work, "Libraries")
+        FolderToPick = courses
+        Run(Sub() InstallFiles.InstallCoursetcr(MakeGameFile(IO.Path.Combine(Work, "dl", "Pines.tcr"), GuidOf(1), "Pines Course")))
+        FolderToPick = libraries
+        Run(Sub() InstallFiles.InstallLibrary(MakeGameFile(IO.Path.Combine(Work, "dl", "PinesLib.tcl"), GuidOf(7), "Pines Lib")))
+        Settings.DefaultInstDir = ""
+        FolderToPick = courses
+        Run(Sub() InstallFiles.InstallCoursetcr(MakeGameFile(IO.Path.Combine(Work, "dl", "Oak.tcr"), GuidOf(2), "Oak Course")))
+        Settings.AskTargetDir = True
+        Settings.InstallLibsSubFldr = False
+        Run(Sub() InstallFiles.InstallLibrary(MakeGameFile(IO.Path.Combine(Work, "dl", "OakLib.tcl"), GuidOf(8), "Oak Lib")))
+        Assert.Equal({"", "|True", "", libraries & "|False"}, FolderQuestions)
     End Sub
 
     <Fact>
@@ -159,7 +177,7 @@ Public Class InstallTests
         Assert.Equal(target, Settings.DefaultLibInstDir)
         Assert.False(Settings.InstallLibsSubFldr)
         Run(Sub() InstallFiles.InstallLibrary(MakeGameFile(IO.Path.Combine(Work, "dl", "PinesLib.tcl"), GuidOf(7), "Pines Lib")))
-        Assert.Equal(0, SelectFolderShown)
+        Assert.Equal(0, FolderQuestions.Count)
         Assert.Equal(target & "\PinesLib.tcl", RegValue("Libraries", GuidOf(7), "Filename"))
 
         Run(Sub()
@@ -171,6 +189,6 @@ Public Class InstallTests
             End Sub)
         FolderToPick = IO.Path.Combine(Work, "Asked")
         Run(Sub() InstallFiles.InstallLibrary(MakeGameFile(IO.Path.Combine(Work, "dl", "OakLib.tcl"), GuidOf(8), "Oak Lib")))
-        Assert.Equal(1, SelectFolderShown)
+        Assert.Equal(1, FolderQuestions.Count)
     End Sub
 End Class

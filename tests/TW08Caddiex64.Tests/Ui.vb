@@ -17,7 +17,8 @@ Friend Module Ui
     Public ReadOnly Answers As New Queue(Of DialogResult)
     ''' <summary>The folder SelectFolder answers with; Nothing cancels it.</summary>
     Public FolderToPick As String
-    Public SelectFolderShown As Integer
+    ''' <summary>What each SelectFolder question showed on opening: its path, then its sub-folder box's state when shown.</summary>
+    Public ReadOnly FolderQuestions As New List(Of String)
     ''' <summary>The files the next file picker answers with; Nothing cancels it.</summary>
     Public FilesToPick As String()
     Public Work As String
@@ -39,7 +40,7 @@ Friend Module Ui
         Messages.Clear()
         Answers.Clear()
         FolderToPick = Nothing
-        SelectFolderShown = 0
+        FolderQuestions.Clear()
         FilesToPick = Nothing
         Work = IO.Path.Combine(IO.Path.GetTempPath(), "tw08test-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(Work)
@@ -100,8 +101,9 @@ Friend Module Ui
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.No)
             ElseIf TypeOf f Is SelectFolder AndAlso f.Modal Then
-                SelectFolderShown += 1
-                DirectCast(f, SelectFolder).SelectedPath.Text = FolderToPick
+                Dim question = DirectCast(f, SelectFolder)
+                FolderQuestions.Add(question.SelectedPath.Text & If(question.DedicatedFolder.Visible, "|" & question.DedicatedFolder.Checked, ""))
+                question.SelectedPath.Text = FolderToPick
                 f.DialogResult = If(FolderToPick Is Nothing, DialogResult.Cancel, DialogResult.OK)
             ElseIf f.GetType().Name = "DialogForm" Then
                 Dim picker = TryCast(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), FileDialog)
