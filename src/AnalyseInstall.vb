@@ -19,8 +19,8 @@ Public Class AnalyseInstall
             Application.DoEvents()
         Else
             ' Setting Value above Maximum throws, so Maximum is raised first once the bar is full.
-            ' Maximum starts at UBoundCourses + UboundLibs, which is two less than the number of
-            ' steps. For example, 3 courses and 2 libraries give Maximum 3 for 5 steps, and the
+            ' Maximum starts at UBoundCourses + UboundLibs (never below 0), which is two less than the
+            ' number of steps. For example, 3 courses and 2 libraries give Maximum 3 for 5 steps, and the
             ' last two steps grow it to 5.
             ProgressBar1.Maximum += 1
             ProgressBar1.Value += 1
@@ -54,13 +54,14 @@ Public Class AnalyseInstall
         Dim CurReqCourses As Array = Nothing
         Dim MisnamedLibs(,) As String = Nothing
         Dim LibLocation As String = Nothing
-        UBoundCourses = UBound(Courses, 1)
-        UboundLibs = UBound(Libraries, 1)
-        ' UBound returns -1 for an empty array.
+        ' GetCourses and GetLibraries return Nothing when none are installed, which counts as an
+        ' empty array, whose UBound is -1.
+        UBoundCourses = If(Courses Is Nothing, -1, UBound(Courses, 1))
+        UboundLibs = If(Libraries Is Nothing, -1, UBound(Libraries, 1))
         If UBoundCourses = -1 Then RichTextBox1.Text &= "WARNING! No Courses installed." & vbNewLine
         If UboundLibs = -1 Then RichTextBox1.Text &= "WARNING! No Libraries installed." & vbNewLine
         ProgressBar1.Minimum = 0
-        ProgressBar1.Maximum = UBoundCourses + UboundLibs
+        ProgressBar1.Maximum = Math.Max(UBoundCourses + UboundLibs, 0)
         ProgressBar1.Value = ProgressBar1.Minimum
         Application.DoEvents()
         If UBoundCourses > -1 Then
@@ -113,7 +114,10 @@ Public Class AnalyseInstall
                         If MisnamedLibs IsNot Nothing Then
                             RichTextBox1.Text &= CurCourse & ": is using mis-named library files.  This could cause undesired effects while playing." & vbNewLine
                             For Count2 = 0 To UBound(MisnamedLibs, 2)
-                                RichTextBox1.Text &= vbTab & MisnamedLibs(0, Count2) & " is actually named " & MisnamedLibs(1, Count2) & vbNewLine
+                                ' Slots the missing-library list used stay Nothing here.
+                                If MisnamedLibs(0, Count2) IsNot Nothing Then
+                                    RichTextBox1.Text &= vbTab & MisnamedLibs(0, Count2) & " is actually named " & MisnamedLibs(1, Count2) & vbNewLine
+                                End If
                             Next
                             RichTextBox1.Text &= vbNewLine
                             ReDim MisnamedLibs(0, 0)

@@ -189,6 +189,7 @@ Public Class CompressCourse
         ' An empty flag is valid and clears the icon.
         If Flag.Text Is Nothing Or Flag.Text = "" Then
             FlagPic.Image = Nothing
+            EnableStartButton()
             Exit Sub
         End If
         If CheckFilePath(Flag.Text) = False Then
@@ -214,6 +215,7 @@ Public Class CompressCourse
         ' An empty CLS path is valid, because the file is optional.
         If CLSFile.Text Is Nothing Or CLSFile.Text = "" Then
             CLSFilePic.Image = Nothing
+            EnableStartButton()
             Exit Sub
         End If
         If CheckFilePath(CLSFile.Text) = False Then
@@ -248,6 +250,7 @@ Public Class CompressCourse
         Dim courseIniFile As String = courseFolder & "\" & courseName & ".ini"
         If INIFile.Text Is Nothing Or INIFile.Text = "" Then
             INIFilePic.Image = Nothing
+            EnableStartButton()
             Exit Sub
         End If
         If CheckFilePath(INIFile.Text) = False Then
@@ -292,8 +295,9 @@ Public Class CompressCourse
             str = Replace(str, "country club", "CC", , , vbTextCompare)
             str = Replace(str, "golf course", "GC", , , vbTextCompare)
             str = Replace(str, "golf club", "GC", , , vbTextCompare)
-            str = Replace(str, "golf country club", "GCC", , , vbTextCompare)
-            str = Replace(str, "golf and country club", "GCC", , , vbTextCompare)
+            ' "country club" is already "CC" here.
+            str = Replace(str, "golf CC", "GCC", , , vbTextCompare)
+            str = Replace(str, "golf and CC", "GCC", , , vbTextCompare)
             str = Replace(str, "golf links", "GL", , , vbTextCompare)
             strProcessed = Strings.Left(str, 15)
             Dim objRegExp
@@ -418,13 +422,13 @@ Public Class CompressCourse
                 ' When no text file exists, a default is written to course.txt in the current
                 ' working directory and then moved into tmpFolder.
                 Dim sw As IO.StreamWriter = New IO.StreamWriter("course.txt", False, System.Text.Encoding.ASCII)
-                sw.WriteLine(Me.Name)
+                sw.WriteLine(courseName)
                 sw.WriteLine("")
-                sw.WriteLine("Thank You for installing " & Me.Name & " using TW Caddie by ZalriNo.com")
+                sw.WriteLine("Thank You for installing " & courseName & " using TW Caddie by ZalriNo.com")
                 sw.WriteLine("To download more user created courses like this one please visit us at ZalriNo.com or NorveVel.com.")
                 sw.WriteLine("")
-                sw.WriteLine("Install Note: You are viewing this because " & Me.Name & " did not have a text file included, to change this text, open TW Caddie, ")
-                sw.Write("locate " & Me.Name & " and click on Properties and select a new text file.")
+                sw.WriteLine("Install Note: You are viewing this because " & courseName & " did not have a text file included, to change this text, open TW Caddie, ")
+                sw.Write("locate " & courseName & " and click on Properties and select a new text file.")
                 sw.Close()
                 sw.Dispose()
                 Folders.MoveFile("course.txt", (tmpFolder & "\course.txt"))

@@ -10,12 +10,14 @@ Public Class CourseList
     ''' Double-clicking a course also opens its properties, the same as the button.
     ''' </summary>
     Public Sub CoursePropBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CoursePropBtn.Click, CourseListBox.DoubleClick
+        If CourseListBox.SelectedIndex = -1 Then Exit Sub 'No course selected
         Dim x As New CourseProperties 'Create Form Variable
         x.Show() 'Show Form
         x = Nothing 'Discard Form Variable
     End Sub
 
     Private Sub LibraryPropBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LibraryPropBtn.Click, LibraryListBox.DoubleClick
+        If LibraryListBox.SelectedIndex = -1 Then Exit Sub 'No library selected
         Dim x As New LibraryProperties 'Create Form Variable
         x.Show() 'Show Form
         x = Nothing 'Discard Form Variable
@@ -28,6 +30,7 @@ Public Class CourseList
     End Sub
 
     Private Sub CompressCourseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompressCourseBtn.Click
+        If CourseListBox.SelectedIndex = -1 Then Exit Sub 'No course selected
         Dim x As New CompressCourse 'Create Form Variable
         x.Show() 'Show Form
         x = Nothing 'Discard Form Variable
@@ -217,6 +220,7 @@ Public Class CourseList
     Private Sub UninstallCourse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UninstallCourse.Click
         ' The ID comes from the item and not from a list position, since sorting reorders the
         ' items.
+        If CourseListBox.SelectedIndex = -1 Then Exit Sub 'No course selected
         Dim item As InstalledCourses = CourseListBox.Items(CourseListBox.SelectedIndex) 'Get Selected course
         Dim ReturnID As String = item.ID 'Get Course ID
         GetRegInfo.UninstallCourse(ReturnID) 'Uninstall Course
@@ -224,6 +228,7 @@ Public Class CourseList
     End Sub
 
     Private Sub UninstallLibrary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UninstallLibrary.Click
+        If LibraryListBox.SelectedIndex = -1 Then Exit Sub 'No library selected
         Dim item As InstalledLibraries = LibraryListBox.Items(LibraryListBox.SelectedIndex) 'Get Selected library
         Dim ReturnID As String = item.ID 'Get Library ID
         GetRegInfo.UninstallLibrary(ReturnID) 'Uninstall Library
@@ -231,7 +236,9 @@ Public Class CourseList
     End Sub
 
     Private Sub CourseListBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CourseListBox.SelectedIndexChanged
-        ' With the setting off, the button is always shown and the registry is not read.
+        ' With the setting off, the button is always shown and the registry is not read. An empty
+        ' selection, as while the list is cleared, leaves the button as it is.
+        If CourseListBox.SelectedIndex = -1 Then Exit Sub
         If My.Settings.HideUninstallBtn Then
             Dim removable As Boolean
             Dim item As InstalledCourses = CourseListBox.Items(CourseListBox.SelectedIndex) 'Get Selected course
@@ -282,6 +289,7 @@ Public Class CourseList
     End Sub
 
     Private Sub LibraryListBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LibraryListBox.SelectedIndexChanged
+        If LibraryListBox.SelectedIndex = -1 Then Exit Sub
         If My.Settings.HideUninstallBtn Then
             Dim removable As Boolean
             Dim item As InstalledLibraries = LibraryListBox.Items(LibraryListBox.SelectedIndex) 'Get Selected library
@@ -300,8 +308,8 @@ Public Class CourseList
     End Sub
 
     Private Sub UserGuideToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserGuideToolStripMenuItem.Click
-        ' The relative path is resolved against the current working directory. The file opens in
+        ' The guide lies beside the program, whatever the working directory. The file opens in
         ' whatever program is associated with .pdf files.
-        Process.Start("UserGuide.pdf")
+        Process.Start(Application.StartupPath & "\UserGuide.pdf")
     End Sub
 End Class

@@ -16,10 +16,11 @@ Public Class CourseProperties
     Private Sub LoadLogo(ByVal FilePath As String)
         Try
             If FileExists(FilePath) Then
+                ' The image of the previous logo is released before the next one is loaded.
+                If pFIeImage IsNot Nothing Then pFIeImage.Dispose()
                 pFIeImage = freeImage.fromFile(FilePath)
-                Dim pBitmap As Bitmap
-                If Not pFIeImage.toBitmap Is Nothing Then
-                    pBitmap = pFIeImage.toBitmap
+                Dim pBitmap As Bitmap = pFIeImage.toBitmap
+                If Not pBitmap Is Nothing Then
                     pBitmap.MakeTransparent()
                     PictureBox1.Image = pBitmap
                 Else

@@ -163,7 +163,7 @@ Public Class Folders
     ''' Zero gives "n/a" rather than "0 bytes". The auto thresholds are strict, so exactly 1024
     ''' gives "1024 bytes" and 1536 gives "1.5 KB". A SizeFormat outside 0 to 5 returns "0".
     ''' </summary>
-    Public Shared Function FormatFileSize(ByVal FileSize As Integer, ByVal SizeFormat As Integer) As String
+    Public Shared Function FormatFileSize(ByVal FileSize As Long, ByVal SizeFormat As Integer) As String
         Dim bsest As String = "0"
 
         If FileSize = 0 Then
@@ -347,6 +347,10 @@ Public Class freeImage
     Private cFIBImage As Integer
     Private cIPrStream As IntPtr
     ''' <summary>
+    ''' The unmanaged copy of the encoded image that cIPrStream reads; freed in Dispose.
+    ''' </summary>
+    Private cIPrData As IntPtr
+    ''' <summary>
     ''' The colour table holds literal RGB values rather than palette indices.
     ''' </summary>
     Private Const DIB_RGB_COLORS As Integer = 0
@@ -378,6 +382,7 @@ Public Class freeImage
         FreeImage_Unload(cFIBImage)
         If cIPrStream.Equals(IntPtr.Zero) = False Then
             FreeImage_CloseMemory(cIPrStream)
+            Marshal.FreeHGlobal(cIPrData)
         End If
 
     End Sub
@@ -404,6 +409,7 @@ Public Class freeImage
 
             ' The device context has to be released before the bitmap is used through GDI+.
             cIGraphics.ReleaseHdc(iIntPtr)
+            cIGraphics.Dispose()
 
             Return cImage
         Catch ex As Exception
@@ -441,6 +447,8 @@ Public Class freeImage
         End If
 
         Dim iFIB As Integer = FreeImage_Load(iFIF, iFileName, 0)
+        ' FreeImage_Load returns 0 when the file could not be loaded.
+        If iFIB = 0 Then Return Nothing
         cFreeImage = New freeImage
         cFreeImage.cIPrStream = IntPtr.Zero
         cFreeImage.cFIBImage = iFIB
@@ -472,9 +480,10 @@ Public Class freeImage
         Dim iFIB As Integer = FreeImage_LoadFromMemory(iFIF, iIPrStream, 0)
 
         Dim cFI As New freeImage
-        ' The memory stream handle is kept so Dispose can close it. Images from fromFile keep
-        ' IntPtr.Zero here.
+        ' The memory stream handle and its data are kept so Dispose can close and free them.
+        ' Images from fromFile keep IntPtr.Zero here.
         cFI.cIPrStream = iIPrStream
+        cFI.cIPrData = iIPr
         cFI.cFIBImage = iFIB
         Return cFI
     End Function
@@ -527,7 +536,7 @@ Public Class freeImage
         ''' </summary>
         FIF_IFF = FIF_LBM
         FIF_XBM = 22
-        FIF_XPM = 2
+        FIF_XPM = 23
     End Enum
 
 End Class

@@ -246,17 +246,17 @@ Public Class GetRegInfo
     End Function
 
     ''' <summary>
-    ''' Sets inHouse to 1 on an existing library key and never creates the key. There is no Try
-    ''' here, so exceptions reach the caller.
+    ''' Sets inHouse to 1 on an existing library key and never creates the key; a missing key is
+    ''' skipped. There is no Try here, so other exceptions reach the caller.
     ''' </summary>
     Public Shared Sub CreateStockLibs(ByVal subkey)
         Dim Rtn As Microsoft.Win32.RegistryKey
         Rtn = Registry.LocalMachine.OpenSubKey(LibraryRegKey & subkey, True)
         If Not Rtn Is Nothing Then
             Rtn.SetValue("inHouse", 1, RegistryValueKind.DWord)
+            Rtn.Flush()
+            Rtn.Close()
         End If
-        Rtn.Flush()
-        Rtn.Close()
         Rtn = Nothing
         CloseReg()
     End Sub
@@ -356,16 +356,17 @@ Public Class GetRegInfo
     End Function
 
     ''' <summary>
-    ''' There is no error handling, so any failure reaches the caller.
+    ''' A missing library key is skipped. There is no other error handling, so any other failure
+    ''' reaches the caller.
     ''' </summary>
     Public Shared Sub UpdateLibraryInfo(ByVal SubKey As String, ByVal Name As String, ByVal Value As String)
         Dim OpenLibraries As Microsoft.Win32.RegistryKey
         OpenLibraries = OpenLibraryReg(SubKey, True)
         If Not OpenLibraries Is Nothing Then
             OpenLibraries.SetValue(Name, Value)
+            OpenLibraries.Flush()
+            OpenLibraries.Close()
         End If
-        OpenLibraries.Flush()
-        OpenLibraries.Close()
         OpenLibraries = Nothing
         CloseReg()
     End Sub

@@ -257,7 +257,7 @@ Public Class InstallDialog
                 'Update the status bar.
                 ProgressBar1.Value = ProgressBar1.Maximum
                 'Remove temp directory.
-                If Exists("Temporary Install Files") Then DeleteFolder("Temporary Install Files")
+                If Exists(Application.StartupPath & "\Temporary Install Files") Then DeleteFolder(Application.StartupPath & "\Temporary Install Files")
                 ' The course and library lists are reloaded once, after all files, and only on the
                 ' file-picker path.
                 CourseList.LoadCourses()

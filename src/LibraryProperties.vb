@@ -61,8 +61,7 @@ Public Class LibraryProperties
             FilePathLabel.ForeColor = Color.Red
             LibrarynameLabel.ForeColor = Color.Red
         Else
-            ' CInt throws if the file is larger than Integer.MaxValue bytes (about 2 GB).
-            FileSize.Text = Folders.FormatFileSize(CInt(Folders.FileSize(LibraryFilePath)), 0)
+            FileSize.Text = Folders.FormatFileSize(Folders.FileSize(LibraryFilePath), 0)
             FilePathPic.Image = Nothing
             FilePathLabel.ForeColor = SystemColors.ControlText
             LibrarynameLabel.ForeColor = SystemColors.ControlText
@@ -120,7 +119,7 @@ Public Class LibraryProperties
         Else
             ApplyButton.Enabled = True
             If returnedLibGUID IsNot Nothing Then
-                FileSize.Text = Folders.FormatFileSize(CInt(Folders.FileSize(FilePath.Text)), 0)
+                FileSize.Text = Folders.FormatFileSize(Folders.FileSize(FilePath.Text), 0)
                 FilePathPic.Image = Nothing
                 FilePathLabel.ForeColor = SystemColors.ControlText
                 LibrarynameLabel.ForeColor = SystemColors.ControlText

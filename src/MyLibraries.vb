@@ -62,15 +62,16 @@ Public Class MyLibraries
         Dim libraries As String
         Dim requestUrl As String
 
-        username = Replace(Me.TextBox1.Text, " ", "%20")
-        password = Me.TextBox2.Text
+        ' The form body is URL-encoded, so every character of the two fields reaches the server.
+        username = Uri.EscapeDataString(Me.TextBox1.Text)
+        password = Uri.EscapeDataString(Me.TextBox2.Text)
         myArray = GetRegInfo.GetLibraries
         libraries = String.Join(",", CType(myArray, String()))
 
 
         requestUrl = "http://www.zalrino.com/mylibraries.asp"
 
-        strData = "username=" & username & "&password=" & Me.TextBox2.Text & "&libraries=" & libraries
+        strData = "username=" & username & "&password=" & password & "&libraries=" & libraries
 
         Try
             Dim objRequest As System.Net.WebRequest
@@ -123,6 +124,7 @@ Public Class MyLibraries
             Me.CancelBTN.Enabled = True
             Me.TextBox1.Enabled = True
             Me.TextBox2.Enabled = True
+            Me.ListBox1.Enabled = True
             MsgBox(ex.ToString)
         End Try
 

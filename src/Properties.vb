@@ -131,7 +131,7 @@ Public Class Properties
             .ShowNewFolderButton = True
             .Description = "Instructions: " & vbNewLine & "Please Locate your Tiger Woods PGA Tour 08 Library Folder"
             .RootFolder = Environment.SpecialFolder.MyComputer
-            If Folders.Exists(My.Settings.DefaultInstDir) = True Then
+            If Folders.Exists(My.Settings.DefaultLibInstDir) = True Then
                 .SelectedPath = My.Settings.DefaultLibInstDir
             End If
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -162,8 +162,8 @@ Public Class Properties
             .Title = "Select Default Logo.dds if logo is missing in Course File"
             ' The filter matches only a file named logo.dds, not any .dds file.
             .Filter = "DirectDraw Surface - Logo.dds|logo.dds"
-            If Folders.Exists(DefaultLogodds.Text) = True Then
-                .InitialDirectory = DefaultLogodds.Text
+            If Folders.FileExists(DefaultLogodds.Text) = True Then
+                .InitialDirectory = My.Computer.FileSystem.GetParentPath(DefaultLogodds.Text)
             End If
             .FilterIndex = 1
             .CheckPathExists = True
@@ -179,8 +179,8 @@ Public Class Properties
         With FileBrowser
             .Title = "Select Default Splash Screen if splash screen is missing in Course File"
             .Filter = "DirectDraw Surface (*.dds)|*.dds|Truevision Targa Graphic (*.tga)|*.tga|All Files (*.dds, *.tga)|*.dds;*.tga"
-            If Folders.Exists(DefaultSplash.Text) = True Then
-                .InitialDirectory = DefaultSplash.Text
+            If Folders.FileExists(DefaultSplash.Text) = True Then
+                .InitialDirectory = My.Computer.FileSystem.GetParentPath(DefaultSplash.Text)
             End If
             ' FilterIndex is 1-based, so 2 opens with the *.tga filter selected.
             .FilterIndex = 2
@@ -198,8 +198,8 @@ Public Class Properties
             .Title = "Select Default flag.dds if flag file is missing in Course File"
             ' The filter matches only a file named flag.dds.
             .Filter = "DirectDraw Surface - Flag.dds|flag.dds"
-            If Folders.Exists(DefaultFlag.Text) = True Then
-                .InitialDirectory = DefaultFlag.Text
+            If Folders.FileExists(DefaultFlag.Text) = True Then
+                .InitialDirectory = My.Computer.FileSystem.GetParentPath(DefaultFlag.Text)
             End If
             .FilterIndex = 1
             .CheckPathExists = True

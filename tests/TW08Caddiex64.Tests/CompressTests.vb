@@ -69,5 +69,23 @@ Public Class CompressTests
         Assert.Equal("DDS ", Text.Encoding.ASCII.GetString(packed("flag.dds"), 0, 4))
         Assert.Equal(packed("flag.dds"), packed("picture.dds"))
         Assert.Contains("did not have a text file included", Text.Encoding.ASCII.GetString(packed("course.txt")))
+        Assert.StartsWith("Oak Hill", Text.Encoding.ASCII.GetString(packed("course.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub ClearingAnOptionalFieldThatShowedAnErrorEnablesStartAgain()
+        Fresh()
+        Seed("Courses", GuidOf(2), "Oak Hill", 0, MakeGameFile(IO.Path.Combine(Work, "Oak", "Oak.tcr"), GuidOf(2), "Oak Hill"))
+        Run(Sub()
+                MainWindow().Show()
+                Dim form As New CompressCourse()
+                form.Show()
+                For Each box In {form.Flag, form.CLSFile, form.INIFile}
+                    box.Text = IO.Path.Combine(Work, "gone")
+                    Assert.False(form.StartBtn.Enabled)
+                    box.Text = ""
+                    Assert.True(form.StartBtn.Enabled, box.Name)
+                Next
+            End Sub)
     End Sub
 End Class

@@ -133,6 +133,30 @@ Public Class InstallTests
     End Sub
 
     <Fact>
+    Public Sub ArchiveSkipsACourseAlreadyInstalledAndKeepsTheFlagOutOfTheSplash()
+        Fresh()
+        Settings.DefaultInstDir = IO.Path.Combine(Work, "Courses")
+        Seed("Courses", GuidOf(1), "Pines Course", 0, "elsewhere.tcr")
+        Dim content = IO.Path.Combine(Work, "content")
+        MakeGameFile(IO.Path.Combine(content, "Pines.tcr"), GuidOf(1), "Pines Course")
+        MakeGameFile(IO.Path.Combine(content, "Ash.tcr"), GuidOf(2), "Ash Course")
+        For Each name In {"flag.dds", "logo.dds"}
+            IO.File.WriteAllText(IO.Path.Combine(content, name), name)
+        Next
+        Dim zip = IO.Path.Combine(Work, "Two.zip")
+        Call New FastZip().CreateZip(zip, content, False, "")
+        SetCommandLine(zip)
+        Run(Sub() MainWindow().Show())
+        Assert.Contains(Messages, Function(m) m.StartsWith("Pines Course is already installed:"))
+        Assert.Equal("elsewhere.tcr", RegValue("Courses", GuidOf(1), "Filename"))
+        Dim folder = IO.Path.Combine(Work, "Courses", "Ash Course")
+        Assert.Equal(Settings.DefaultInstDir & "\Ash Course\Ash.tcr", RegValue("Courses", GuidOf(2), "Filename"))
+        ' With no picture in the archive, the built-in splash is used, not the flag.
+        Assert.Equal("DDS ", Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(IO.Path.Combine(folder, "splash.dds")), 0, 4))
+        Assert.Equal("flag.dds", IO.File.ReadAllText(IO.Path.Combine(folder, "flag.dds")))
+    End Sub
+
+    <Fact>
     Public Sub MissingLibrariesAreReportedAndListed()
         Fresh()
         Settings.DefaultInstDir = IO.Path.Combine(Work, "Courses")
@@ -140,16 +164,59 @@ Public Class InstallTests
         Answer(DialogResult.Yes)
         Run(Sub()
                 Try
-                    InstallFiles.InstallCoursetcr(MakeGameFile(IO.Path.Combine(Work, "dl", "Pines.tcr"), GuidOf(1), "Pines Course", GuidOf(7), "Pines Lib", GuidOf(9), "Oak Lib"))
+                    InstallFiles.InstallCoursetcr(MakeGameFile(IO.Path.Combine(Work, "dl", "Pines.tcr"), GuidOf(1), "Pines Course", GuidOf(7), "Pines Lib", GuidOf(9), "Oak & Ash Lib"))
                 Catch ex As ComponentModel.Win32Exception
                     ' Opening the report is the browser's, which Mono's Process.Start cannot reach.
                 End Try
             End Sub)
-        Assert.Contains(Messages, Function(m) m.StartsWith("You are missing 1 libraries required for Pines Course:") AndAlso m.Contains("Oak Lib") AndAlso Not m.Contains("Pines Lib"))
+        Assert.Contains(Messages, Function(m) m.StartsWith("You are missing 1 libraries required for Pines Course:") AndAlso m.Contains("Oak & Ash Lib") AndAlso Not m.Contains("Pines Lib"))
         Dim report = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "missingfiles.html"))
-        Assert.Contains("Oak Lib", report)
+        ' The name is shown as text and passed whole in the search link.
+        Assert.Contains("<br>Oak &amp; Ash Lib - <a title=""Search ZalriNo.com for Oak &amp; Ash Lib""", report)
+        Assert.Contains("libname=Oak%20%26%20Ash%20Lib&src", report)
         Assert.Contains(GuidOf(9), report)
         Assert.DoesNotContain("libname=Pines Lib", report)
+    End Sub
+
+    <Fact>
+    Public Sub WithDuplicateWarningsOffAnExistingFileIsReplacedAndYesMakesANewCourseFolder()
+        Fresh()
+        Settings.WarnDupFiles = False
+        Settings.DefaultInstDir = IO.Path.Combine(Work, "Courses")
+        Settings.DefaultLibInstDir = IO.Path.Combine(Work, "Libraries")
+        Dim oldLibrary = IO.Path.Combine(Work, "Libraries", "Pines Lib", "PinesLib.tcl")
+        Dim oldCourse = IO.Path.Combine(Work, "Courses", "Pines Course", "Pines.tcr")
+        For Each old In {oldLibrary, oldCourse, IO.Path.Combine(Work, "Courses", "Oak Course", "notes.txt")}
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(old))
+            IO.File.WriteAllText(old, "old")
+        Next
+        Dim library = MakeGameFile(IO.Path.Combine(Work, "dl", "PinesLib.tcl"), GuidOf(7), "Pines Lib")
+        Dim course = MakeGameFile(IO.Path.Combine(Work, "dl", "Pines.tcr"), GuidOf(1), "Pines Course")
+        ' The existing course folder is kept when its question is answered No.
+        Run(Sub()
+                InstallFiles.InstallLibrary(library)
+                InstallFiles.InstallCoursetcr(course)
+            End Sub)
+        Assert.Equal(IO.File.ReadAllBytes(library), IO.File.ReadAllBytes(oldLibrary))
+        Assert.Equal(Settings.DefaultLibInstDir & "\Pines Lib\PinesLib.tcl", RegValue("Libraries", GuidOf(7), "Filename"))
+        Assert.Equal(IO.File.ReadAllBytes(course), IO.File.ReadAllBytes(oldCourse))
+        Answer(DialogResult.Yes)
+        Run(Sub() InstallFiles.InstallCoursetcr(MakeGameFile(IO.Path.Combine(Work, "dl", "Oak.tcr"), GuidOf(2), "Oak Course")))
+        Assert.Equal(Settings.DefaultInstDir & "\Oak Course_0\Oak.tcr", RegValue("Courses", GuidOf(2), "Filename"))
+        Assert.True(IO.File.Exists(IO.Path.Combine(Work, "Courses", "Oak Course_0", "Oak.tcr")))
+    End Sub
+
+    <Fact>
+    Public Sub CancellingTheFolderQuestionInstallsNothing()
+        Fresh()
+        Run(Sub()
+                InstallFiles.InstallLibrary(MakeGameFile(IO.Path.Combine(Work, "dl", "PinesLib.tcl"), GuidOf(7), "Pines Lib"))
+                InstallFiles.InstallCoursetcr(MakeGameFile(IO.Path.Combine(Work, "dl", "Pines.tcr"), GuidOf(1), "Pines Course"))
+            End Sub)
+        Assert.Equal(2, FolderQuestions.Count)
+        Assert.False(GetRegInfo.isLibraryInstalled(GuidOf(7)))
+        Assert.False(GetRegInfo.isCourseInstalled(GuidOf(1)))
+        Assert.Empty(Messages)
     End Sub
 
     <Fact>

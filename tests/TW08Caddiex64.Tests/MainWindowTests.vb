@@ -17,6 +17,10 @@ Public Class MainWindowTests
                 Assert.True(main.UninstallCourse.Visible)
                 main.CourseListBox.SelectedIndex = 1
                 Assert.False(main.UninstallCourse.Visible)
+                ' An empty selection leaves the buttons as they are.
+                main.CourseListBox.SelectedIndex = -1
+                main.LibraryListBox.SelectedIndex = -1
+                Assert.False(main.UninstallCourse.Visible)
                 Seed("Courses", GuidOf(5), "Carnoustie Test", 0)
                 main.RefeshCourses.PerformClick()
                 Assert.Equal(3, main.CourseListBox.Items.Count)

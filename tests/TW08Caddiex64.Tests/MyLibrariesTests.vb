@@ -5,7 +5,7 @@ Public Class MyLibrariesTests
         Dim stillOpen As Boolean
         ' The program reaches the service through the standard proxy setting.
         Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & Port)
-        Dim service = MyLibrariesService.Service.Start(Port, "alice smith", "secret")
+        Dim service = MyLibrariesService.Service.Start(Port, "alice smith", "sécret & co=1+2%")
         Try
             Run(Sub()
                     Dim form As New MyLibraries()
@@ -34,7 +34,8 @@ Public Class MyLibrariesTests
     Public Sub SyncShowsTheServiceAnswerAndKeepsTheUserName()
         Fresh()
         SeedLibraries()
-        Assert.False(Sync("secret"))
+        ' The password holds characters that a form body must encode.
+        Assert.False(Sync("sécret & co=1+2%"))
         ' Closing the form shows the main window again, which reports that no course is installed.
         Assert.Equal("Welcome alice smith." & vbNewLine & vbNewLine & "3 libraries received." & vbNewLine & "Your MyLibraries list is up to date.", Messages(0))
         Assert.Equal("alice smith", TW08Caddiex64.My.MySettings.Default.Username)

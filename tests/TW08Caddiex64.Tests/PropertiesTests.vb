@@ -102,6 +102,10 @@ Public Class PropertiesTests
         Dim copy = IO.Path.Combine(Work, "moved", "PinesLib.tcl")
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(copy))
         IO.File.Copy(CStr(RegValue("Libraries", GuidOf(7), "Filename")), copy)
+        ' A library file of 3 GB; the file system stores it sparse.
+        Using data As New IO.FileStream(copy, IO.FileMode.Open)
+            data.SetLength(3L * 1024 * 1024 * 1024)
+        End Using
         Dim other = MakeGameFile(IO.Path.Combine(Work, "other", "OakLib.tcl"), GuidOf(9), "Oak Lib")
         OpenMainWindow()
         Run(Sub()
@@ -111,6 +115,7 @@ Public Class PropertiesTests
                 Assert.Null(form.FilePathPic.Image)
                 form.FilePath.Text = other
                 form.FilePath.Text = copy
+                Assert.Equal("3.00 GB", form.FileSize.Text)
                 form.ApplyButton.PerformClick()
                 Assert.False(form.ApplyButton.Enabled)
             End Sub)
@@ -139,6 +144,19 @@ Public Class PropertiesTests
         Assert.Contains("Birch Lib v2: Missing or invalid file path.", report)
         Assert.DoesNotContain("Pines Lib:", report)
         Assert.Contains(Messages, Function(m) m.StartsWith("The Contents of this report have been copied to your clipboard."))
+    End Sub
+
+    <Fact>
+    Public Sub AnalyzeWarnsWhenNoLibraryIsInstalled()
+        Fresh()
+        Seed("Courses", GuidOf(2), "Birch Course", 0, MakeGameFile(IO.Path.Combine(Work, "birch", "Birch.tcr"), GuidOf(2), "Birch Course"))
+        Run(Sub()
+                Dim form As New AnalyseInstall()
+                form.Show()
+                form.StartBtn.PerformClick()
+                Assert.StartsWith("WARNING! No Libraries installed.", form.RichTextBox1.Text)
+                Assert.True(form.DoneBtn.Enabled)
+            End Sub)
     End Sub
 
     <Fact>

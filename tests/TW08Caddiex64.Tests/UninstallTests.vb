@@ -18,6 +18,11 @@ Public Class UninstallTests
                 Answer(DialogResult.Yes, DialogResult.Yes)
                 main.UninstallCourse.PerformClick()
                 Assert.Equal(0, main.CourseListBox.Items.Count)
+                ' With nothing left to select, these buttons do nothing.
+                main.UninstallCourse.PerformClick()
+                main.CoursePropBtn.PerformClick()
+                main.CompressCourseBtn.PerformClick()
+                Assert.True(main.Visible)
             End Sub)
         Assert.Null(RegValue("Courses", GuidOf(1), "Name"))
         Assert.False(IO.Directory.Exists(folder))
@@ -51,6 +56,10 @@ Public Class UninstallTests
                 main.Show()
                 Answer(DialogResult.Yes, DialogResult.Yes)
                 main.UninstallLibrary.PerformClick()
+                ' With nothing left to select, these buttons do nothing.
+                main.UninstallLibrary.PerformClick()
+                main.LibraryPropBtn.PerformClick()
+                Assert.True(main.Visible)
             End Sub)
         Assert.Null(RegValue("Libraries", GuidOf(7), "Name"))
         Assert.False(IO.Directory.Exists(IO.Path.Combine(Work, "Libraries", "Pines Lib")))
@@ -71,6 +80,10 @@ Public Class UninstallTests
                 Assert.True(GetRegInfo.isLibraryInstalled(GuidOf(7)))
                 Assert.False(GetRegInfo.isLibraryInstalled(GuidOf(8)))
                 Assert.Null(GetRegInfo.GetCoursesUsed(GuidOf(7)))
+                ' Writing to a library that is not installed skips it and creates no key.
+                GetRegInfo.UpdateLibraryInfo(GuidOf(8), "Name", "Oak Lib")
+                GetRegInfo.CreateStockLibs(GuidOf(8))
+                Assert.False(GetRegInfo.isLibraryInstalled(GuidOf(8)))
             End Sub)
     End Sub
 End Class
