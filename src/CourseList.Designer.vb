@@ -22,9 +22,9 @@ Partial Class CourseList
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CourseList))
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.InstallToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.AnalyzeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ExitToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.OptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.PropertiesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.CourseDownloadscomMyLibrariesSyncToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -58,7 +58,7 @@ Partial Class CourseList
         Me.RefreshLibs = New System.Windows.Forms.Button
         Me.UninstallLibrary = New System.Windows.Forms.Button
         Me.LibraryPropBtn = New System.Windows.Forms.Button
-        Me.Button12 = New System.Windows.Forms.Button
+        Me.InstallLibraryBTN = New System.Windows.Forms.Button
         Me.LibraryListBox = New System.Windows.Forms.ListBox
         Me.SelectCourse = New System.Windows.Forms.OpenFileDialog
         Me.CoursePrintBtn = New System.Windows.Forms.Button
@@ -77,24 +77,24 @@ Partial Class CourseList
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitToolStripMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem1})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InstallToolStripMenuItem, Me.AnalyzeToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         resources.ApplyResources(Me.FileToolStripMenuItem, "FileToolStripMenuItem")
+        '
+        'InstallToolStripMenuItem
+        '
+        Me.InstallToolStripMenuItem.Name = "InstallToolStripMenuItem"
+        resources.ApplyResources(Me.InstallToolStripMenuItem, "InstallToolStripMenuItem")
+        '
+        'AnalyzeToolStripMenuItem
+        '
+        Me.AnalyzeToolStripMenuItem.Name = "AnalyzeToolStripMenuItem"
+        resources.ApplyResources(Me.AnalyzeToolStripMenuItem, "AnalyzeToolStripMenuItem")
         '
         'ExitToolStripMenuItem
         '
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         resources.ApplyResources(Me.ExitToolStripMenuItem, "ExitToolStripMenuItem")
-        '
-        'ToolStripMenuItem1
-        '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        resources.ApplyResources(Me.ToolStripMenuItem1, "ToolStripMenuItem1")
-        '
-        'ExitToolStripMenuItem1
-        '
-        Me.ExitToolStripMenuItem1.Name = "ExitToolStripMenuItem1"
-        resources.ApplyResources(Me.ExitToolStripMenuItem1, "ExitToolStripMenuItem1")
         '
         'OptionsToolStripMenuItem
         '
@@ -272,7 +272,7 @@ Partial Class CourseList
         Me.InstalledLibraries.Controls.Add(Me.RefreshLibs)
         Me.InstalledLibraries.Controls.Add(Me.UninstallLibrary)
         Me.InstalledLibraries.Controls.Add(Me.LibraryPropBtn)
-        Me.InstalledLibraries.Controls.Add(Me.Button12)
+        Me.InstalledLibraries.Controls.Add(Me.InstallLibraryBTN)
         Me.InstalledLibraries.Controls.Add(Me.LibraryListBox)
         Me.InstalledLibraries.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         resources.ApplyResources(Me.InstalledLibraries, "InstalledLibraries")
@@ -299,11 +299,11 @@ Partial Class CourseList
         Me.LibraryPropBtn.Name = "LibraryPropBtn"
         Me.LibraryPropBtn.UseVisualStyleBackColor = True
         '
-        'Button12
+        'InstallLibraryBTN
         '
-        resources.ApplyResources(Me.Button12, "Button12")
-        Me.Button12.Name = "Button12"
-        Me.Button12.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.InstallLibraryBTN, "InstallLibraryBTN")
+        Me.InstallLibraryBTN.Name = "InstallLibraryBTN"
+        Me.InstallLibraryBTN.UseVisualStyleBackColor = True
         '
         'LibraryListBox
         '
@@ -371,9 +371,9 @@ Partial Class CourseList
     Friend WithEvents LibraryListBox As System.Windows.Forms.ListBox
     Friend WithEvents SelectCourse As System.Windows.Forms.OpenFileDialog
     Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InstallToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ExitToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnalyzeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PropertiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DownloadsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -392,7 +392,7 @@ Partial Class CourseList
     Friend WithEvents TigerWoodsCommunityTWCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TWCHomePage As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CompressCourseBtn As System.Windows.Forms.Button
-    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents InstallLibraryBTN As System.Windows.Forms.Button
     Friend WithEvents CourseDownloadscomMyLibrariesSyncToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MyLibrariesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -23,7 +23,7 @@ Public Class CourseList
         x = Nothing 'Discard Form Variable
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub AnalyzeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnalyzeToolStripMenuItem.Click
         Dim x As New AnalyseInstall 'Create Form Variable
         x.Show() 'Show Form
         x = Nothing 'Discard Form Variable
@@ -121,7 +121,7 @@ Public Class CourseList
         End If
         strLibraries = Nothing 'Discard Array
     End Sub
-    Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Sub CourseList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or _
             ControlStyles.DoubleBuffer, True)
 
@@ -162,17 +162,11 @@ Public Class CourseList
         Process.Start("http://www.coursedownloads.com/coursesource/libraries.asp?gameid=11")
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this handler is wired to the Utilities menu item.
-    ''' </summary>
-    Private Sub LiveLeaderboardsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CourseDownloadsUtilities.Click
+    Private Sub UtilitiesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CourseDownloadsUtilities.Click
         Process.Start("http://www.coursedownloads.com/extras/viewcat.asp?gameid=11")
     End Sub
 
-    ''' <summary>
-    ''' This handler is wired to the Leaderboards menu item.
-    ''' </summary>
-    Private Sub LiveLeaderboardsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CourseDownloadsLeaderboards.Click
+    Private Sub LiveLeaderboardsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CourseDownloadsLeaderboards.Click
         Process.Start("http://www.leaderboards.coursedownloads.com")
     End Sub
 
@@ -184,7 +178,7 @@ Public Class CourseList
         Process.Start("http://www.coursedownloads.com/forum/index.asp")
     End Sub
 
-    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CourseDownloadsHome.Click
+    Private Sub HomeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CourseDownloadsHome.Click
         Process.Start("http://www.coursedownloads.com")
     End Sub
 
@@ -193,9 +187,9 @@ Public Class CourseList
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this item opens the install dialog, the same as both Install buttons.
+    ''' Opens the install dialog, the same as both Install buttons.
     ''' </summary>
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+    Private Sub InstallToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstallToolStripMenuItem.Click
         'Open install dialog from the menu
         Me.Hide() 'Hide CourseList
         Dim ShowInstallDialog As New InstallDialog() 'Create Install Dialog Form Variable
@@ -210,10 +204,7 @@ Public Class CourseList
         ShowInstallDialog.Dispose() 'Release the hidden dialog, so it is never finalized
     End Sub
 
-    ''' <summary>
-    ''' This is the File menu item that actually quits.
-    ''' </summary>
-    Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Application.Exit()
     End Sub
 
@@ -240,15 +231,15 @@ Public Class CourseList
         ' selection, as while the list is cleared, leaves the button as it is.
         If CourseListBox.SelectedIndex = -1 Then Exit Sub
         If My.Settings.HideUninstallBtn Then
-            Dim removable As Boolean
+            Dim inHouse As Boolean
             Dim item As InstalledCourses = CourseListBox.Items(CourseListBox.SelectedIndex) 'Get Selected course
             Dim CourseID As String = item.ID 'Get ID from Select Course
 
             ' An "inHouse" value of True hides the uninstall button. False is the fallback passed
             ' in for a missing value, which leaves the button visible.
-            removable = isNULLBoolean(GetCourseInfo(CourseID, "inHouse"), False)
+            inHouse = isNULLBoolean(GetCourseInfo(CourseID, "inHouse"), False)
 
-            If removable = True Then
+            If inHouse = True Then
                 UninstallCourse.Visible = False
             Else
                 UninstallCourse.Visible = True
@@ -259,10 +250,9 @@ Public Class CourseList
     End Sub
 
     ''' <summary>
-    ''' Button12 is the Install button in the Libraries box. It runs the same install dialog as
-    ''' InstallCourseBTN.
+    ''' The Install button in the Libraries box runs the same install dialog as InstallCourseBTN.
     ''' </summary>
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
+    Private Sub InstallLibraryBTN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstallLibraryBTN.Click
         Me.Hide() 'Hide CourseList
         Dim ShowInstallDialog As New InstallDialog() 'Create Install Dialog Form Variable
         If ShowInstallDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then 'Show Form
@@ -291,13 +281,13 @@ Public Class CourseList
     Private Sub LibraryListBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LibraryListBox.SelectedIndexChanged
         If LibraryListBox.SelectedIndex = -1 Then Exit Sub
         If My.Settings.HideUninstallBtn Then
-            Dim removable As Boolean
+            Dim inHouse As Boolean
             Dim item As InstalledLibraries = LibraryListBox.Items(LibraryListBox.SelectedIndex) 'Get Selected library
-            Dim CourseID As String = item.ID 'Get ID from Selected Library
+            Dim LibraryID As String = item.ID 'Get ID from Selected Library
 
-            removable = isNULLBoolean(GetLibraryInfo(CourseID, "inHouse"), False)
+            inHouse = isNULLBoolean(GetLibraryInfo(LibraryID, "inHouse"), False)
 
-            If removable = True Then
+            If inHouse = True Then
                 UninstallLibrary.Visible = False
             Else
                 UninstallLibrary.Visible = True

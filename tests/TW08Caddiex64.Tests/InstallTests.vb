@@ -31,8 +31,8 @@ Public Class InstallTests
                 Dim main = MainWindow()
                 main.Show()
                 main.InstallCourseBTN.PerformClick()
-                main.Button12.PerformClick()
-                main.ExitToolStripMenuItem.PerformClick()
+                main.InstallLibraryBTN.PerformClick()
+                main.InstallToolStripMenuItem.PerformClick()
                 Assert.True(main.Visible)
             End Sub)
         ' A dialog left undisposed is finalized after the lists' GC.Collect, which ends the program
