@@ -24,7 +24,7 @@ Partial Class CompressCourse
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.TextFilePic = New System.Windows.Forms.PictureBox
         Me.LogoPic = New System.Windows.Forms.PictureBox
-        Me.PilenamePic = New System.Windows.Forms.PictureBox
+        Me.FilenamePic = New System.Windows.Forms.PictureBox
         Me.PicturePic = New System.Windows.Forms.PictureBox
         Me.CourseTextBtn = New System.Windows.Forms.Button
         Me.SplashScreenBtn = New System.Windows.Forms.Button
@@ -54,7 +54,7 @@ Partial Class CompressCourse
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
         Me.PictureBox2 = New System.Windows.Forms.PictureBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.TCX_PathBtn = New System.Windows.Forms.Button
         Me.TCX_Path = New System.Windows.Forms.TextBox
         Me.StartBtn = New System.Windows.Forms.Button
         Me.CancelBTN = New System.Windows.Forms.Button
@@ -66,7 +66,7 @@ Partial Class CompressCourse
         Me.GroupBox1.SuspendLayout()
         CType(Me.TextFilePic, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LogoPic, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PilenamePic, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.FilenamePic, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PicturePic, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox2.SuspendLayout()
         CType(Me.CLSFilePic, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -101,7 +101,7 @@ Partial Class CompressCourse
         '
         Me.GroupBox1.Controls.Add(Me.TextFilePic)
         Me.GroupBox1.Controls.Add(Me.LogoPic)
-        Me.GroupBox1.Controls.Add(Me.PilenamePic)
+        Me.GroupBox1.Controls.Add(Me.FilenamePic)
         Me.GroupBox1.Controls.Add(Me.PicturePic)
         Me.GroupBox1.Controls.Add(Me.CourseTextBtn)
         Me.GroupBox1.Controls.Add(Me.SplashScreenBtn)
@@ -140,14 +140,14 @@ Partial Class CompressCourse
         Me.LogoPic.TabIndex = 23
         Me.LogoPic.TabStop = False
         '
-        'PilenamePic
+        'FilenamePic
         '
-        Me.PilenamePic.Location = New System.Drawing.Point(85, 21)
-        Me.PilenamePic.Name = "PilenamePic"
-        Me.PilenamePic.Size = New System.Drawing.Size(16, 16)
-        Me.PilenamePic.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.PilenamePic.TabIndex = 21
-        Me.PilenamePic.TabStop = False
+        Me.FilenamePic.Location = New System.Drawing.Point(85, 21)
+        Me.FilenamePic.Name = "FilenamePic"
+        Me.FilenamePic.Size = New System.Drawing.Size(16, 16)
+        Me.FilenamePic.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.FilenamePic.TabIndex = 21
+        Me.FilenamePic.TabStop = False
         '
         'PicturePic
         '
@@ -392,7 +392,7 @@ Partial Class CompressCourse
         '
         Me.GroupBox3.Controls.Add(Me.PictureBox2)
         Me.GroupBox3.Controls.Add(Me.Label1)
-        Me.GroupBox3.Controls.Add(Me.Button1)
+        Me.GroupBox3.Controls.Add(Me.TCX_PathBtn)
         Me.GroupBox3.Controls.Add(Me.TCX_Path)
         Me.GroupBox3.Location = New System.Drawing.Point(12, 120)
         Me.GroupBox3.Name = "GroupBox3"
@@ -419,15 +419,15 @@ Partial Class CompressCourse
         Me.Label1.Text = "TCX Path:"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Button1
+        'TCX_PathBtn
         '
-        Me.Button1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
-        Me.Button1.Location = New System.Drawing.Point(580, 17)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(23, 23)
-        Me.Button1.TabIndex = 27
-        Me.Button1.Text = "..."
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.TCX_PathBtn.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.TCX_PathBtn.Location = New System.Drawing.Point(580, 17)
+        Me.TCX_PathBtn.Name = "TCX_PathBtn"
+        Me.TCX_PathBtn.Size = New System.Drawing.Size(23, 23)
+        Me.TCX_PathBtn.TabIndex = 27
+        Me.TCX_PathBtn.Text = "..."
+        Me.TCX_PathBtn.UseVisualStyleBackColor = True
         '
         'TCX_Path
         '
@@ -504,7 +504,7 @@ Partial Class CompressCourse
         Me.GroupBox1.PerformLayout()
         CType(Me.TextFilePic, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LogoPic, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PilenamePic, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.FilenamePic, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PicturePic, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox2.PerformLayout()
@@ -522,7 +522,7 @@ Partial Class CompressCourse
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents TextFilePic As System.Windows.Forms.PictureBox
     Friend WithEvents LogoPic As System.Windows.Forms.PictureBox
-    Friend WithEvents PilenamePic As System.Windows.Forms.PictureBox
+    Friend WithEvents FilenamePic As System.Windows.Forms.PictureBox
     Friend WithEvents PicturePic As System.Windows.Forms.PictureBox
     Friend WithEvents CourseTextBtn As System.Windows.Forms.Button
     Friend WithEvents SplashScreenBtn As System.Windows.Forms.Button
@@ -552,7 +552,7 @@ Partial Class CompressCourse
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents TCX_PathBtn As System.Windows.Forms.Button
     Friend WithEvents TCX_Path As System.Windows.Forms.TextBox
     Friend WithEvents StartBtn As System.Windows.Forms.Button
     Friend WithEvents CancelBTN As System.Windows.Forms.Button

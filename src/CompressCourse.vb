@@ -79,7 +79,7 @@ Public Class CompressCourse
     Private Sub EnableStartButton()
         ' Start is enabled only when no field shows an error icon. Each TextChanged handler sets
         ' its icon to the error image or to Nothing, then calls this.
-        If (PilenamePic.Image IsNot Nothing) Or (LogoPic.Image IsNot Nothing) Or (PicturePic.Image IsNot Nothing) Or (TextFilePic.Image IsNot Nothing) Or (FlagPic.Image IsNot Nothing) Or (CLSFilePic.Image IsNot Nothing) Or (INIFilePic.Image IsNot Nothing) Then
+        If (FilenamePic.Image IsNot Nothing) Or (LogoPic.Image IsNot Nothing) Or (PicturePic.Image IsNot Nothing) Or (TextFilePic.Image IsNot Nothing) Or (FlagPic.Image IsNot Nothing) Or (CLSFilePic.Image IsNot Nothing) Or (INIFilePic.Image IsNot Nothing) Then
             StartBtn.Enabled = False
         Else
             StartBtn.Enabled = True
@@ -102,10 +102,10 @@ Public Class CompressCourse
     Private Sub Filename_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Filename.TextChanged
         Dim courseListSelectedItem As String = GetSubKey()
         If CheckFilePath([Filename].Text) = False Then
-            PilenamePic.Image = My.Resources.errorsmall_16x16
+            FilenamePic.Image = My.Resources.errorsmall_16x16
         Else
             If LCase(Folders.GetFileExtension([Filename].Text)) <> ".tcr" Then
-                PilenamePic.Image = My.Resources.errorsmall_16x16
+                FilenamePic.Image = My.Resources.errorsmall_16x16
                 MsgBox("Please select a valid EA SPORTS Course File (*.tcr).", MsgBoxStyle.Information)
                 ' Assigning Text re-raises this handler, so the registered path is validated in
                 ' turn.
@@ -114,11 +114,11 @@ Public Class CompressCourse
                 ' The file must belong to the course opened in this form. Its GUID is compared
                 ' with the selected ID, ignoring case.
                 If LCase(ReadFiles.GetCourseGUID([Filename].Text)) <> LCase(courseListSelectedItem) Then
-                    PilenamePic.Image = My.Resources.errorsmall_16x16
+                    FilenamePic.Image = My.Resources.errorsmall_16x16
                     MsgBox("Please select the EA SPORTS Course File (*.tcr) for " & CoursenameLabel.Text & ".", MsgBoxStyle.Information)
                     [Filename].Text = GetRegInfo.GetCourseInfo(courseListSelectedItem, "Filename")
                 Else
-                    PilenamePic.Image = Nothing
+                    FilenamePic.Image = Nothing
                 End If
             End If
         End If
@@ -381,7 +381,7 @@ Public Class CompressCourse
             If Folders.FileExists(courseFilePath) Then
                 System.IO.File.Copy(courseFilePath, tmpFolder & "\" & FormatTCXName(courseName) & ".tcr", True)
             Else
-                PilenamePic.Image = My.Resources.errorsmall_16x16
+                FilenamePic.Image = My.Resources.errorsmall_16x16
                 Filename.Text = GetRegInfo.GetCourseInfo(courseListSelectedItem, "Filename")
                 ' Filename is restored before throwing, so the form shows the registered course
                 ' file when the error appears.
@@ -533,7 +533,7 @@ Public Class CompressCourse
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub TCX_PathBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TCX_PathBtn.Click
         With FolderBrowser
             .Description = "Instructions: " & ControlChars.NewLine & "Please Locate Installation Folder"
             ' Starts the browser at the current path only when that folder exists.

@@ -20,10 +20,10 @@ Partial Class MyLibraries
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.TextBox2 = New System.Windows.Forms.TextBox
-        Me.LinkLabel2 = New System.Windows.Forms.LinkLabel
-        Me.LinkLabel1 = New System.Windows.Forms.LinkLabel
-        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.PasswordText = New System.Windows.Forms.TextBox
+        Me.RegisterLink = New System.Windows.Forms.LinkLabel
+        Me.ForgotPasswordLink = New System.Windows.Forms.LinkLabel
+        Me.UsernameText = New System.Windows.Forms.TextBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
@@ -38,10 +38,10 @@ Partial Class MyLibraries
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.TextBox2)
-        Me.GroupBox1.Controls.Add(Me.LinkLabel2)
-        Me.GroupBox1.Controls.Add(Me.LinkLabel1)
-        Me.GroupBox1.Controls.Add(Me.TextBox1)
+        Me.GroupBox1.Controls.Add(Me.PasswordText)
+        Me.GroupBox1.Controls.Add(Me.RegisterLink)
+        Me.GroupBox1.Controls.Add(Me.ForgotPasswordLink)
+        Me.GroupBox1.Controls.Add(Me.UsernameText)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.Label1)
         Me.GroupBox1.Location = New System.Drawing.Point(12, 12)
@@ -51,42 +51,42 @@ Partial Class MyLibraries
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Login Details"
         '
-        'TextBox2
+        'PasswordText
         '
-        Me.TextBox2.Location = New System.Drawing.Point(75, 39)
-        Me.TextBox2.MaxLength = 20
-        Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(216, 20)
-        Me.TextBox2.TabIndex = 2
-        Me.TextBox2.UseSystemPasswordChar = True
+        Me.PasswordText.Location = New System.Drawing.Point(75, 39)
+        Me.PasswordText.MaxLength = 20
+        Me.PasswordText.Name = "PasswordText"
+        Me.PasswordText.Size = New System.Drawing.Size(216, 20)
+        Me.PasswordText.TabIndex = 2
+        Me.PasswordText.UseSystemPasswordChar = True
         '
-        'LinkLabel2
+        'RegisterLink
         '
-        Me.LinkLabel2.AutoSize = True
-        Me.LinkLabel2.Location = New System.Drawing.Point(297, 20)
-        Me.LinkLabel2.Name = "LinkLabel2"
-        Me.LinkLabel2.Size = New System.Drawing.Size(46, 13)
-        Me.LinkLabel2.TabIndex = 3
-        Me.LinkLabel2.TabStop = True
-        Me.LinkLabel2.Text = "Register"
+        Me.RegisterLink.AutoSize = True
+        Me.RegisterLink.Location = New System.Drawing.Point(297, 20)
+        Me.RegisterLink.Name = "RegisterLink"
+        Me.RegisterLink.Size = New System.Drawing.Size(46, 13)
+        Me.RegisterLink.TabIndex = 3
+        Me.RegisterLink.TabStop = True
+        Me.RegisterLink.Text = "Register"
         '
-        'LinkLabel1
+        'ForgotPasswordLink
         '
-        Me.LinkLabel1.AutoSize = True
-        Me.LinkLabel1.Location = New System.Drawing.Point(297, 46)
-        Me.LinkLabel1.Name = "LinkLabel1"
-        Me.LinkLabel1.Size = New System.Drawing.Size(86, 13)
-        Me.LinkLabel1.TabIndex = 4
-        Me.LinkLabel1.TabStop = True
-        Me.LinkLabel1.Text = "Forgot Password"
+        Me.ForgotPasswordLink.AutoSize = True
+        Me.ForgotPasswordLink.Location = New System.Drawing.Point(297, 46)
+        Me.ForgotPasswordLink.Name = "ForgotPasswordLink"
+        Me.ForgotPasswordLink.Size = New System.Drawing.Size(86, 13)
+        Me.ForgotPasswordLink.TabIndex = 4
+        Me.ForgotPasswordLink.TabStop = True
+        Me.ForgotPasswordLink.Text = "Forgot Password"
         '
-        'TextBox1
+        'UsernameText
         '
-        Me.TextBox1.Location = New System.Drawing.Point(75, 13)
-        Me.TextBox1.MaxLength = 20
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(216, 20)
-        Me.TextBox1.TabIndex = 1
+        Me.UsernameText.Location = New System.Drawing.Point(75, 13)
+        Me.UsernameText.MaxLength = 20
+        Me.UsernameText.Name = "UsernameText"
+        Me.UsernameText.Size = New System.Drawing.Size(216, 20)
+        Me.UsernameText.TabIndex = 1
         '
         'Label2
         '
@@ -186,16 +186,16 @@ Partial Class MyLibraries
 
     End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents UsernameText As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
-    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents RegisterLink As System.Windows.Forms.LinkLabel
+    Friend WithEvents ForgotPasswordLink As System.Windows.Forms.LinkLabel
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents CancelBTN As System.Windows.Forms.Button
     Friend WithEvents StartBTN As System.Windows.Forms.Button
-    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents PasswordText As System.Windows.Forms.TextBox
 End Class

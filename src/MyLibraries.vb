@@ -1,12 +1,12 @@
 Public Class MyLibraries
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MyLibraries_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CourseList.Hide()
 
         If My.Settings.Username IsNot Nothing Then
-            Me.TextBox1.Text = My.Settings.Username
+            Me.UsernameText.Text = My.Settings.Username
         End If
-        Me.TextBox1.SelectAll()
+        Me.UsernameText.SelectAll()
 
         Me.Icon = My.Resources.cs_icon
 
@@ -33,8 +33,8 @@ Public Class MyLibraries
         Me.ListBox1.Sorted = True
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged, TextBox2.TextChanged
-        If Me.TextBox1.Text <> "" And Me.TextBox2.Text <> "" Then
+    Private Sub Credentials_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UsernameText.TextChanged, PasswordText.TextChanged
+        If Me.UsernameText.Text <> "" And Me.PasswordText.Text <> "" Then
             Me.StartBTN.Enabled = True
         Else
             Me.StartBTN.Enabled = False
@@ -51,8 +51,8 @@ Public Class MyLibraries
 
         Me.StartBTN.Enabled = False
         Me.CancelBTN.Enabled = False
-        Me.TextBox1.Enabled = False
-        Me.TextBox2.Enabled = False
+        Me.UsernameText.Enabled = False
+        Me.PasswordText.Enabled = False
         Me.ListBox1.Enabled = False
 
         Dim username As String
@@ -63,8 +63,8 @@ Public Class MyLibraries
         Dim requestUrl As String
 
         ' The form body is URL-encoded, so every character of the two fields reaches the server.
-        username = Uri.EscapeDataString(Me.TextBox1.Text)
-        password = Uri.EscapeDataString(Me.TextBox2.Text)
+        username = Uri.EscapeDataString(Me.UsernameText.Text)
+        password = Uri.EscapeDataString(Me.PasswordText.Text)
         myArray = GetRegInfo.GetLibraries
         libraries = String.Join(",", CType(myArray, String()))
 
@@ -99,13 +99,13 @@ Public Class MyLibraries
                 MsgBox(AddMsgBoxBreaks(Trim(sURLContents)), MsgBoxStyle.Information)
                 Me.CancelBTN.Enabled = True
 
-                My.Settings.Username = Me.TextBox1.Text
+                My.Settings.Username = Me.UsernameText.Text
                 Me.Close()
             Else
                 Me.StartBTN.Enabled = True
                 Me.CancelBTN.Enabled = True
-                Me.TextBox1.Enabled = True
-                Me.TextBox2.Enabled = True
+                Me.UsernameText.Enabled = True
+                Me.PasswordText.Enabled = True
                 Me.ListBox1.Enabled = True
                 MsgBox("Incorrect User Name or Password.", MsgBoxStyle.Information)
             End If
@@ -115,15 +115,15 @@ Public Class MyLibraries
         Catch webex As Net.WebException
             Me.StartBTN.Enabled = True
             Me.CancelBTN.Enabled = True
-            Me.TextBox1.Enabled = True
-            Me.TextBox2.Enabled = True
+            Me.UsernameText.Enabled = True
+            Me.PasswordText.Enabled = True
             Me.ListBox1.Enabled = True
             MsgBox(webex.Message & vbNewLine & vbNewLine & "The most common reason for this is an invalid User Name or Password.", MsgBoxStyle.Information)
         Catch ex As Exception
             Me.StartBTN.Enabled = True
             Me.CancelBTN.Enabled = True
-            Me.TextBox1.Enabled = True
-            Me.TextBox2.Enabled = True
+            Me.UsernameText.Enabled = True
+            Me.PasswordText.Enabled = True
             Me.ListBox1.Enabled = True
             MsgBox(ex.ToString)
         End Try
@@ -138,11 +138,11 @@ Public Class MyLibraries
         Me.Close()
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+    Private Sub RegisterLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles RegisterLink.LinkClicked
         Process.Start("http://www.zalrino.com/register.asp")
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+    Private Sub ForgotPasswordLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ForgotPasswordLink.LinkClicked
         Process.Start("http://www.zalrino.com/forgotpassword.asp")
     End Sub
 

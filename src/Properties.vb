@@ -3,7 +3,7 @@ Public Class Properties
     ''' <summary>
     ''' Cancel only closes the form, so edits never reach My.Settings unless Save is pressed.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelBtn.Click
+    Private Sub CancelBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelBtn.Click
         Me.Close()
     End Sub
 
@@ -72,7 +72,7 @@ Public Class Properties
         End With
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBtn.Click
+    Private Sub SaveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBtn.Click
         With My.Settings
             .DefaultDownLdDir = DefaultDownLdDir.Text
             .DefaultFlag = DefaultFlag.Text

@@ -11,9 +11,9 @@ Public Class MyLibrariesTests
                     Dim form As New MyLibraries()
                     form.Show()
                     Assert.Equal({"Oak Lib", "Pines Lib"}, form.ListBox1.Items.Cast(Of Object).Select(Function(i) i.ToString()))
-                    form.TextBox1.Text = "alice smith"
+                    form.UsernameText.Text = "alice smith"
                     Assert.False(form.StartBTN.Enabled)
-                    form.TextBox2.Text = password
+                    form.PasswordText.Text = password
                     Assert.True(form.StartBTN.Enabled)
                     form.StartBTN.PerformClick()
                     stillOpen = form.Visible
