@@ -8,32 +8,32 @@ Public Class LibraryProperties
         If rtnSubKey Is Nothing Then Me.Close()
         Return rtnSubKey
     End Function
-    Private Sub LoadCourses(ByVal SubKey As Object)
+    Private Sub LoadCourses(ByVal SubKey As String)
         Try
             ListView1.View = View.Details
             ' A width of -2 makes the ListView size the column to fit its header text.
             Dim ColumNwidth As Integer = -2
             ListView1.Columns.Add("Library is being used by these courses", ColumNwidth, HorizontalAlignment.Left)
-            Dim CourseList As Array = GetRegInfo.GetCoursesUsed(CType(SubKey, String))
+            Dim CoursesUsed As Array = GetRegInfo.GetCoursesUsed(SubKey)
             Dim NumberCourses As Integer
             Dim icounter As Integer
-            If Not IsDBNull(CourseList) Or CourseList IsNot Nothing Then
+            If Not IsDBNull(CoursesUsed) Or CoursesUsed IsNot Nothing Then
                 ' Only indices 0 to UBound - 1 are listed. An array with UBound 3 shows items 0, 1
                 ' and 2, and one with UBound 0 gives -1, which disables the list.
-                NumberCourses = UBound(CourseList, 1) - 1
+                NumberCourses = UBound(CoursesUsed, 1) - 1
                 If NumberCourses < 0 Then
                     ListView1.Enabled = False
                 Else
                     For icounter = 0 To NumberCourses
-                        ListView1.Items.Add(CourseList(icounter))
+                        ListView1.Items.Add(CoursesUsed(icounter))
                         ListView1.Sorting = SortOrder.Ascending
                     Next
                 End If
-                Array.Clear(CourseList, 0, 0)
+                Array.Clear(CoursesUsed, 0, 0)
             Else
                 ListView1.Enabled = False
             End If
-            CourseList = Nothing
+            CoursesUsed = Nothing
             NumberCourses = Nothing
             icounter = Nothing
             ColumNwidth = Nothing
@@ -48,8 +48,8 @@ Public Class LibraryProperties
         CourseList.Hide()
         Dim SubKey As String
         SubKey = GetSubKey()
-        Dim LibraryName As String = CType(GetRegInfo.GetLibraryInfo(SubKey, "Name"), String)
-        Dim LibraryFilePath As String = CType(GetRegInfo.GetLibraryInfo(SubKey, "Filename"), String)
+        Dim LibraryName As String = GetRegInfo.GetLibraryInfo(SubKey, "Name")
+        Dim LibraryFilePath As String = GetRegInfo.GetLibraryInfo(SubKey, "Filename")
         ' Setting the text raises TextChanged, which runs EnableApplyBtn. Because the text equals
         ' the registry path, Apply stays disabled unless the file's GUID differs.
         FilePath.Text = LibraryFilePath
@@ -103,7 +103,7 @@ Public Class LibraryProperties
         Dim SubKey As String
         SubKey = GetSubKey()
         ' Set returned Items
-        Dim LibraryFilePath As String = CType(GetRegInfo.GetLibraryInfo(SubKey, "Filename"), String)
+        Dim LibraryFilePath As String = GetRegInfo.GetLibraryInfo(SubKey, "Filename")
         Dim returnedLibGUID As String = Nothing
         ' Check text box for inputs 
         If Folders.FileExists(FilePath.Text) Then
@@ -135,15 +135,15 @@ Public Class LibraryProperties
         LibraryFilePath = Nothing
     End Sub
     ''' <summary>
-    ''' Returns the string "True" or "False". The caller compares it with a Boolean, which VB
-    ''' converts. The checks run in order: the file exists, it has a .tcl extension in any case, its
-    ''' name and GUID are readable, and the GUID equals SubKey. Only then is the registry written.
+    ''' Returns True when the path is unchanged or was saved. The checks run in order: the file
+    ''' exists, it has a .tcl extension in any case, its name and GUID are readable, and the GUID
+    ''' equals SubKey. Only then is the registry written.
     ''' </summary>
-    Private Function UpdateFilePath(ByVal SubKey As String) As String
-        Dim rtnValue As String = CType(False, String)
-        Dim LibraryFilePath As String = CType(GetRegInfo.GetLibraryInfo(SubKey, "Filename"), String)
-        Dim errormsgImage As Object = My.Resources.errorsmall_16x16
-        Dim errormsgColor As Object = System.Drawing.Color.Red
+    Private Function UpdateFilePath(ByVal SubKey As String) As Boolean
+        Dim rtnValue As Boolean = False
+        Dim LibraryFilePath As String = GetRegInfo.GetLibraryInfo(SubKey, "Filename")
+        Dim errormsgImage As Image = My.Resources.errorsmall_16x16
+        Dim errormsgColor As Color = Color.Red
         Dim LibName As String
         Dim LibGUID As String
         With FilePath
@@ -151,38 +151,38 @@ Public Class LibraryProperties
             If .Text <> LibraryFilePath Then
                 If Folders.FileExists(.Text) = False Then
                     MsgBox("Invlaid file path given for Library File.", MsgBoxStyle.Critical)
-                    FilePathPic.Image = CType(errormsgImage, Image)
-                    FilePathLabel.ForeColor = CType(errormsgColor, Color)
-                    rtnValue = CType(False, String)
+                    FilePathPic.Image = errormsgImage
+                    FilePathLabel.ForeColor = errormsgColor
+                    rtnValue = False
                 ElseIf LCase(Folders.GetFileExtension(.Text)) <> ".tcl" Then
                     MsgBox("Invlaid file extension for Library File." + vbNewLine + vbNewLine + "Please locate a valid Library file (*.tcl).", MsgBoxStyle.Critical)
-                    FilePathPic.Image = CType(errormsgImage, Image)
-                    FilePathLabel.ForeColor = CType(errormsgColor, Color)
-                    rtnValue = CType(False, String)
+                    FilePathPic.Image = errormsgImage
+                    FilePathLabel.ForeColor = errormsgColor
+                    rtnValue = False
                 Else
                     LibName = ReadFiles.GetCourseName(FilePath.Text)
                     LibGUID = ReadFiles.GetCourseGUID(FilePath.Text)
                     If LibName Is Nothing Or LibGUID Is Nothing Then
                         MsgBox("The selected Library file is invalid.", MsgBoxStyle.Critical)
-                        FilePathPic.Image = CType(errormsgImage, Image)
-                        FilePathLabel.ForeColor = CType(errormsgColor, Color)
-                        rtnValue = CType(False, String)
-                        FilePath.Text = CType(LibraryFilePath, String)
+                        FilePathPic.Image = errormsgImage
+                        FilePathLabel.ForeColor = errormsgColor
+                        rtnValue = False
+                        FilePath.Text = LibraryFilePath
                     Else
                         ''' Check for Library GUID
                         If LCase(LibGUID) <> LCase(SubKey) Then
                             MsgBox("You are trying to install a new library, please select the same library, or use the library install feature.", MsgBoxStyle.Critical)
-                            FilePathPic.Image = CType(errormsgImage, Image)
-                            FilePathLabel.ForeColor = CType(errormsgColor, Color)
-                            rtnValue = CType(False, String)
-                            FilePath.Text = CType(LibraryFilePath, String)
+                            FilePathPic.Image = errormsgImage
+                            FilePathLabel.ForeColor = errormsgColor
+                            rtnValue = False
+                            FilePath.Text = LibraryFilePath
                         Else
                             ' The value is written under the same name it is read by, "Filename".
                             GetRegInfo.UpdateLibraryInfo(SubKey, "Filename", .Text)
                             GetRegInfo.UpdateLibraryInfo(SubKey, "Name", LibName)
                             FilePathPic.Image = Nothing
                             FilePathLabel.ForeColor = SystemColors.ControlText
-                            rtnValue = CType(True, String)
+                            rtnValue = True
                         End If
                     End If
                     ''' Cleanup
@@ -192,7 +192,7 @@ Public Class LibraryProperties
             Else
                 FilePathPic.Image = Nothing
                 FilePathLabel.ForeColor = SystemColors.ControlText
-                rtnValue = CType(True, String)
+                rtnValue = True
             End If
         End With
         ' cleanup and return value
@@ -203,10 +203,10 @@ Public Class LibraryProperties
     End Function
 
     ''' <summary>
-    ''' Returns a Boolean inside an Object: True only when the path update succeeded.
+    ''' Returns True only when the path update succeeded.
     ''' </summary>
-    Private Function UpdateLibrary() As Object
-        Dim rtnValue As Object = False
+    Private Function UpdateLibrary() As Boolean
+        Dim rtnValue As Boolean = False
         Dim FilesHaveFailed As Integer = 0
         Dim SubKey As String = GetSubKey()
         ' Update the File Path in the registry
