@@ -240,11 +240,11 @@ Public Class CourseProperties
     ''' Validates and saves the course file path. It succeeds only for an existing .tcr file whose
     ''' header GUID matches SubKey.
     ''' </summary>
-    Private Function UpdateFilePath(ByVal SubKey As String) As String
-        Dim updated As String = False
+    Private Function UpdateFilePath(ByVal SubKey As String) As Boolean
+        Dim updated As Boolean = False
         Dim oldpath As String = GetRegInfo.GetCourseInfo(SubKey, "Filename")
-        Dim icon2 = My.Resources.errorsmall_16x16
-        Dim icon2color = Color.Red
+        Dim errormsgImage = My.Resources.errorsmall_16x16
+        Dim errormsgColor = Color.Red
 
         With FilePath
             ' A field equal to its stored value counts as a success and clears its marker, so
@@ -252,22 +252,22 @@ Public Class CourseProperties
             If Not (.Text = oldpath) Then
                 If Not FileExists(.Text) Then 'Make sure the file exists
                     MsgBox("Invlaid file path given for Course File.", MsgBoxStyle.Critical)
-                    FilePathPic.Image = icon2
-                    FilePathLabel.ForeColor = icon2color
+                    FilePathPic.Image = errormsgImage
+                    FilePathLabel.ForeColor = errormsgColor
                     updated = False
                 ElseIf Not LCase(GetFileExtension(.Text)) = ".tcr" Then 'Make sure the file has a valid extension
                     MsgBox("Invlaid file extension for Course File." & vbNewLine & vbNewLine & _
                            "Please locate a valid course file (*.tcr).", MsgBoxStyle.Critical)
-                    FilePathPic.Image = icon2
-                    FilePathLabel.ForeColor = icon2color
+                    FilePathPic.Image = errormsgImage
+                    FilePathLabel.ForeColor = errormsgColor
                     updated = False
                 Else 'Make sure the *.tcr file has the proper header for this SubKey.
                     Dim descripname As String = ReadFiles.GetCourseName(FilePath.Text)
                     Dim desciptguid As String = ReadFiles.GetCourseGUID(FilePath.Text)
                     If descripname Is Nothing Or desciptguid Is Nothing Then
                         MsgBox("The selected course file is invalid.", MsgBoxStyle.Critical)
-                        FilePathPic.Image = icon2
-                        FilePathLabel.ForeColor = icon2color
+                        FilePathPic.Image = errormsgImage
+                        FilePathLabel.ForeColor = errormsgColor
                         updated = False
                         ' When the header is unreadable or the GUID differs, the box reverts to
                         ' the stored path. A missing file or a wrong extension leaves the text as
@@ -275,8 +275,8 @@ Public Class CourseProperties
                         .Text = oldpath
                     ElseIf Not LCase(desciptguid) = LCase(SubKey) Then 'if the guid's don't match
                         MsgBox("You are trying to install a new course, please select the same course, or use the course install feature.", MsgBoxStyle.Critical)
-                        FilePathPic.Image = icon2
-                        FilePathLabel.ForeColor = icon2color
+                        FilePathPic.Image = errormsgImage
+                        FilePathLabel.ForeColor = errormsgColor
                         updated = False
                         .Text = oldpath
                     Else
@@ -301,28 +301,28 @@ Public Class CourseProperties
             End If
         End With
         oldpath = Nothing
-        icon2 = Nothing
-        icon2color = Nothing
+        errormsgImage = Nothing
+        errormsgColor = Nothing
         Return updated
     End Function
 
     Private Function UpdateFlag(ByVal SubKey As String) As Boolean
         Dim updated As Boolean = False
         Dim oldpath As String = GetRegInfo.GetCourseInfo(SubKey, "Flag")
-        Dim icon2 = My.Resources.errorsmall_16x16
-        Dim icon2color = Color.Red
+        Dim errormsgImage = My.Resources.errorsmall_16x16
+        Dim errormsgColor = Color.Red
         With CourseFlag
             If Not (.Text = oldpath Or .Text Is Nothing) Then
                 If Not FileExists(.Text) Then 'Make sure the file exists
                     MsgBox("Invlaid file path given for Course Flag.", MsgBoxStyle.Critical)
-                    CourseFlagPic.Image = icon2
-                    CourseFlagLabel.ForeColor = icon2color
+                    CourseFlagPic.Image = errormsgImage
+                    CourseFlagLabel.ForeColor = errormsgColor
                     updated = False
                 ElseIf Not LCase(GetFileExtension(.Text)) = ".dds" Then 'Make sure the file has a valid extension
                     MsgBox("Invlaid file extension for Course Flag." & vbNewLine & vbNewLine & _
                            "Please locate a valid flag.dds file.", MsgBoxStyle.Critical)
-                    CourseFlagPic.Image = icon2
-                    CourseFlagLabel.ForeColor = icon2color
+                    CourseFlagPic.Image = errormsgImage
+                    CourseFlagLabel.ForeColor = errormsgColor
                     updated = False
                 Else
                     UpdateCourseInfo(SubKey, "Flag", .Text)
@@ -337,30 +337,30 @@ Public Class CourseProperties
             End If
         End With
         oldpath = Nothing
-        icon2 = Nothing
-        icon2color = Nothing
+        errormsgImage = Nothing
+        errormsgColor = Nothing
         Return updated
 
     End Function
 
-    Private Function UpdateLogo(ByVal SubKey As String)
-        Dim updated As Object = False
+    Private Function UpdateLogo(ByVal SubKey As String) As Boolean
+        Dim updated As Boolean = False
         Dim oldpath As String = GetRegInfo.GetCourseInfo(SubKey, "Logo")
-        Dim icon2 = My.Resources.errorsmall_16x16
-        Dim icon2color = Color.Red
+        Dim errormsgImage = My.Resources.errorsmall_16x16
+        Dim errormsgColor = Color.Red
 
         With CourseLogo
             If Not .Text = oldpath Then
                 If Not FileExists(.Text) Then 'Make sure the file exists
                     MsgBox("Invlaid file path given for Course Logo.", MsgBoxStyle.Critical)
-                    CourseLogoPic.Image = icon2
-                    CourseLogoLabel.ForeColor = icon2color
+                    CourseLogoPic.Image = errormsgImage
+                    CourseLogoLabel.ForeColor = errormsgColor
                     updated = False
                 ElseIf Not LCase(GetFileExtension(.Text)) = ".dds" Then 'Make sure the file has a valid extension
                     MsgBox("Invlaid file extension for Course Logo." & vbNewLine & vbNewLine & _
                            "Please locate a valid logo.dds file.", MsgBoxStyle.Critical)
-                    CourseLogoPic.Image = icon2
-                    CourseLogoLabel.ForeColor = icon2color
+                    CourseLogoPic.Image = errormsgImage
+                    CourseLogoLabel.ForeColor = errormsgColor
                     updated = False
                 Else
                     UpdateCourseInfo(SubKey, "Logo", .Text)
@@ -375,28 +375,28 @@ Public Class CourseProperties
             End If
         End With
         oldpath = Nothing
-        icon2 = Nothing
-        icon2color = Nothing
+        errormsgImage = Nothing
+        errormsgColor = Nothing
         Return updated
     End Function
 
-    Private Function UpdatePicture(ByVal SubKey As String)
-        Dim updated As Object = False
+    Private Function UpdatePicture(ByVal SubKey As String) As Boolean
+        Dim updated As Boolean = False
         Dim oldpath As String = GetRegInfo.GetCourseInfo(SubKey, "Picture")
-        Dim icon2 = My.Resources.errorsmall_16x16
-        Dim icon2color = Color.Red
+        Dim errormsgImage = My.Resources.errorsmall_16x16
+        Dim errormsgColor = Color.Red
         With SplashScreen
             If Not .Text = oldpath Then
                 If Not FileExists(.Text) Then 'Make sure the file exists
                     MsgBox("Invlaid file path given for Splash Screen.", MsgBoxStyle.Critical)
-                    SplashScreenPic.Image = icon2
-                    SplashScreenLabel.ForeColor = icon2color
+                    SplashScreenPic.Image = errormsgImage
+                    SplashScreenLabel.ForeColor = errormsgColor
                     updated = False
                 ElseIf Not LCase(GetFileExtension(.Text)) = ".dds" And Not LCase(GetFileExtension(.Text)) = ".tga" Then 'Make sure the file has a valid extension
                     MsgBox("Invlaid file extension for Course Picture." & vbNewLine & vbNewLine & _
                            "Please locate a valid Course Picture file (*.dds, *.tga).", MsgBoxStyle.Critical)
-                    SplashScreenPic.Image = icon2
-                    SplashScreenLabel.ForeColor = icon2color
+                    SplashScreenPic.Image = errormsgImage
+                    SplashScreenLabel.ForeColor = errormsgColor
                     updated = False
                 Else
                     UpdateCourseInfo(SubKey, "Picture", .Text)
@@ -411,27 +411,27 @@ Public Class CourseProperties
             End If
         End With
         oldpath = Nothing
-        icon2 = Nothing
-        icon2color = Nothing
+        errormsgImage = Nothing
+        errormsgColor = Nothing
         Return updated
     End Function
 
     Private Function UpdateText(ByVal SubKey As String) As Boolean
         Dim updated As Boolean = False
         Dim oldpath As String = GetRegInfo.GetCourseInfo(SubKey, "Text")
-        Dim icon2 = My.Resources.errorsmall_16x16
-        Dim icon2color = Color.Red
+        Dim errormsgImage = My.Resources.errorsmall_16x16
+        Dim errormsgColor = Color.Red
         With CourseText
             If Not (.Text = oldpath Or .Text Is Nothing) Then
                 If Not FileExists(.Text) Then 'Make sure the file exists
                     MsgBox("Invlaid file path given for Course Text.", MsgBoxStyle.Critical)
-                    CourseTextPic.Image = icon2
+                    CourseTextPic.Image = errormsgImage
                     CourseTextLabel.ForeColor = Color.Red
                     updated = False
                 ElseIf Not LCase(GetFileExtension(.Text)) = ".txt" Then
                     MsgBox("Invlaid file extension for Course Text." & vbNewLine & vbNewLine & _
                            "Please locate a valid Text file (*.txt).", MsgBoxStyle.Critical)
-                    CourseTextPic.Image = icon2
+                    CourseTextPic.Image = errormsgImage
                     CourseTextLabel.ForeColor = Color.Red
                     updated = False
                 Else
@@ -447,16 +447,16 @@ Public Class CourseProperties
             End If
         End With
         oldpath = Nothing
-        icon2 = Nothing
-        icon2color = Nothing
+        errormsgImage = Nothing
+        errormsgColor = Nothing
         Return updated
     End Function
 
     ''' <summary>
     ''' Returns True only when all five fields either match the registry or were saved.
     ''' </summary>
-    Private Function UpdateCourse()
-        Dim updated As Object = False
+    Private Function UpdateCourse() As Boolean
+        Dim updated As Boolean = False
         Dim num As Int32 = 0
         Dim SubKey As String = GetSubKey()
         ' Each field is validated in its own statement, so every field is checked and reports its
