@@ -25,7 +25,7 @@ Public Class CompressCourse
     Private Function GetSubKey() As String
         Dim courseListSelectedItem As String
         'Get selected course
-        Dim selCourse As InstalledCourses = CType(CourseList.CourseListBox.Items(CourseList.CourseListBox.SelectedIndex), InstalledCourses)
+        Dim selCourse As InstalledCourses = CourseList.CourseListBox.Items(CourseList.CourseListBox.SelectedIndex)
         courseListSelectedItem = selCourse.ID
         If courseListSelectedItem Is Nothing Then
             Me.Close()
@@ -361,7 +361,7 @@ Public Class CompressCourse
             Dim textFilePath As String = Me.TextFile.Text
             Dim iniFilePath As String = Me.INIFile.Text
             Dim clsFilePath As String = Me.CLSFile.Text
-            Dim outputFile As Object = Me.TCX_Path.Text & "\" & FormatTCXName(courseName) & ".tcx"
+            Dim outputFile As String = Me.TCX_Path.Text & "\" & FormatTCXName(courseName) & ".tcx"
             Dim compressedFile As String = AppDataFolder & "\" & FormatTCXName(courseName) & ".zip"
             'Create Folder
             StatusTextLabel.Text = "Creating Folders..."
@@ -395,7 +395,7 @@ Public Class CompressCourse
             Else
                 ' A missing logo is replaced by the built-in resource, so the archive always
                 ' contains logo.dds.
-                System.IO.File.WriteAllBytes((tmpFolder & "\logo.dds"), My.Resources.logo)
+                System.IO.File.WriteAllBytes(tmpFolder & "\logo.dds", My.Resources.logo)
             End If
             StatusTextLabel.Text = "Validating Flag..."
             Call RefreshProgressBar()
@@ -403,7 +403,7 @@ Public Class CompressCourse
                 System.IO.File.Copy(flagPath, tmpFolder & "\flag.dds", True)
             Else
                 ' The flag may be left empty; the built-in flag.dds is packaged instead.
-                System.IO.File.WriteAllBytes((tmpFolder & "\flag.dds"), My.Resources.flag)
+                System.IO.File.WriteAllBytes(tmpFolder & "\flag.dds", My.Resources.flag)
             End If
             StatusTextLabel.Text = "Validating Splash Screen..."
             Call RefreshProgressBar()
@@ -412,7 +412,7 @@ Public Class CompressCourse
                 ' is always written as picture.dds.
                 System.IO.File.Copy(texture, tmpFolder & "\picture" & Folders.GetFileExtension(texture), True)
             Else
-                System.IO.File.WriteAllBytes((tmpFolder & "\picture.dds"), My.Resources.splash)
+                System.IO.File.WriteAllBytes(tmpFolder & "\picture.dds", My.Resources.splash)
             End If
             StatusTextLabel.Text = "Validating Course Text..."
             Call RefreshProgressBar()
@@ -431,7 +431,7 @@ Public Class CompressCourse
                 sw.Write("locate " & courseName & " and click on Properties and select a new text file.")
                 sw.Close()
                 sw.Dispose()
-                Folders.MoveFile("course.txt", (tmpFolder & "\course.txt"))
+                Folders.MoveFile("course.txt", tmpFolder & "\course.txt")
             End If
             StatusTextLabel.Text = "Validating Course INI..."
             Call RefreshProgressBar()
@@ -523,7 +523,7 @@ Public Class CompressCourse
             System.Diagnostics.Process.Start("explorer.exe", TCX_Path.Text)
             Me.Close()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             ProgressBar1.Visible = False
             StatusTextLabel.Visible = False
             GroupBox3.Enabled = True
