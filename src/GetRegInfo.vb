@@ -8,7 +8,7 @@ Public Class GetRegInfo
     Private Const GameName As String = "Tiger Woods PGA Tour 2008"
     Private Const TigerWoodsKey As String = "SOFTWARE\Wow6432Node\EA Sports\Tiger Woods PGA TOUR 08\"
     Private Const CourseRegKey As String = "SOFTWARE\Wow6432Node\EA Sports\Tiger Woods PGA TOUR 08\Courses\"
-    Private Const LibraryRegKey As String = "SOFTWARE\Wow6432Node\\EA Sports\Tiger Woods PGA TOUR 08\Libraries\"
+    Private Const LibraryRegKey As String = "SOFTWARE\Wow6432Node\EA Sports\Tiger Woods PGA TOUR 08\Libraries\"
     Private Const NoCourses As String = "You have no courses installed for Tiger Woods PGA Tour 2008"
     Private Const NoLibraries As String = "You have no libraries installed for Tiger Woods PGA Tour 2008"
 
@@ -205,9 +205,7 @@ Public Class GetRegInfo
         GetCourses = Nothing
         Try
             Dim CoursesReg As Microsoft.Win32.RegistryKey
-            Dim s As String = Nothing
-            ' s is Nothing, so the Courses key itself is opened.
-            CoursesReg = OpenCourseReg(s, False)
+            CoursesReg = OpenCourseReg(Nothing, False)
             If CoursesReg Is Nothing Then
                 Throw New System.Exception(NoCourses)
             End If
@@ -315,8 +313,7 @@ Public Class GetRegInfo
         Dim sLibraries As Array = Nothing
         Try
             Dim LibrariesReg As Microsoft.Win32.RegistryKey
-            Dim s As String = Nothing
-            LibrariesReg = OpenLibraryReg(s, False)
+            LibrariesReg = OpenLibraryReg(Nothing, False)
 
             If LibrariesReg Is Nothing Then
                 Throw New System.Exception(NoLibraries)
@@ -328,7 +325,6 @@ Public Class GetRegInfo
             LibrariesReg.Flush()
             LibrariesReg.Close()
             LibrariesReg = Nothing
-            s = Nothing
             CloseReg()
 
         Catch ex As Exception
