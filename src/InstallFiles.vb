@@ -357,7 +357,7 @@ Class InstallFiles
                 Dim CourseText As String = GetText(path)
                 Dim CourseIni As String = GetIniFile(path)
                 Dim Coursecls As String = GetclsFile(path)
-                Dim Coursecliniini As String = GetclsiniFile(path)
+                Dim CourseClsIni As String = GetclsiniFile(path)
                 Installpath = GetCourseInstallPath(CourseName)
                 If Installpath Is Nothing Then Continue For
                 InstallName = Installpath & "\" & FileName
@@ -430,9 +430,9 @@ Class InstallFiles
                     If Not Folders.Exists(Installpath & "\cls") Then Folders.CreateFolder(Installpath & "\cls")
                     Folders.MoveFile(Coursecls, Installpath & "\cls\cls.tbf")
                 End If
-                If Coursecliniini IsNot Nothing Then
+                If CourseClsIni IsNot Nothing Then
                     If Not Folders.Exists(Installpath & "\cls") Then Folders.CreateFolder(Installpath & "\cls")
-                    Folders.MoveFile(Coursecliniini, Installpath & "\cls\cls.ini")
+                    Folders.MoveFile(CourseClsIni, Installpath & "\cls\cls.ini")
                 End If
                 GetRegInfo.CreateNewCourse(CourseGUID, InstallName, CourseFlag, 0, CourseLogo, CourseName, CourseSplash, CourseText)
                 CheckforMissingLibs(InstallName)
@@ -450,7 +450,7 @@ Class InstallFiles
                 CourseText = Nothing
                 CourseIni = Nothing
                 Coursecls = Nothing
-                Coursecliniini = Nothing
+                CourseClsIni = Nothing
             Next i
             Array.Clear(getfiles, 0, 0)
             getfiles = Nothing
@@ -475,7 +475,7 @@ Class InstallFiles
         Dim CourseText As String = Nothing
         Dim CourseIni As String = Nothing
         Dim Coursecls As String = Nothing
-        Dim Coursecliniini As String = Nothing
+        Dim CourseClsIni As String = Nothing
         Installpath = GetCourseInstallPath(CourseName)
         If Installpath Is Nothing Then Exit Sub
         InstallName = Installpath & "\" & FileName
@@ -551,7 +551,7 @@ Class InstallFiles
         CourseText = Nothing
         CourseIni = Nothing
         Coursecls = Nothing
-        Coursecliniini = Nothing
+        CourseClsIni = Nothing
     End Sub
     Public Shared Sub CheckforMissingLibs(ByVal FILE_NAME As String)
         Dim reqgames As Array = ReadFiles.GetReqCourses(FILE_NAME)
@@ -562,7 +562,6 @@ Class InstallFiles
         Dim Num As Integer = UBound(reqgames, 1) - 1
         Dim MissingCount As Integer = 0
         Const Comp = 0
-        Dim strComponent As String = Nothing
         Dim temp(,) As String = Nothing
         For i = 0 To Num
             If GetRegInfo.isLibraryInstalled(gameguid(i)) = False Then
@@ -591,7 +590,6 @@ Class InstallFiles
         Num = 0
         i = 0
         MissingCount = 0
-        strComponent = Nothing
     End Sub
     Public Shared Function InstallFolders(ByVal ZipFile) As String
         Dim destfolder As String = Nothing
@@ -609,8 +607,7 @@ Class InstallFiles
         Return destfolder
     End Function
     Public Shared Function UnZipFiles(ByVal ZipFile As String)
-        Dim destfolder As Object = InstallFolders(ZipFile)
-        Return destfolder
+        Return InstallFolders(ZipFile)
     End Function
     Public Shared Sub FindLibraries(ByVal path As String)
         If Folders.Exists(path) Then
