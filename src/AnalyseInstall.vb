@@ -53,7 +53,6 @@ Public Class AnalyseInstall
         Dim CurGUIDs As Array = Nothing
         Dim CurReqCourses As Array = Nothing
         Dim MisnamedLibs(,) As String = Nothing
-        Dim LibLocation As String = Nothing
         ' GetCourses and GetLibraries return Nothing when none are installed, which counts as an
         ' empty array, whose UBound is -1.
         UBoundCourses = If(Courses Is Nothing, -1, UBound(Courses, 1))

@@ -120,11 +120,9 @@ Public Class GetRegInfo
             Dim CourseReqGUIDS As Array
             Dim GUIDStr As String
             Dim CoursesUsed As String
-            Dim AllCourses As String
 
             CourseReqGUIDS = Nothing
             CourseFileName = Nothing
-            AllCourses = Nothing
             GUIDStr = Nothing
             CoursesUsed = Nothing
 

@@ -9,7 +9,6 @@ Public Class InstallDialog
             DeleteFolder(Application.StartupPath & "\Temporary Install Files")
             Dim ZipFile As String = Nothing
             Dim fext As String = Nothing
-            Dim fname As String = Nothing
             'Get the file from command line arguments.
             ZipFile = My.Application.CommandLineArgs.Item(0)
             'Update form Title.
@@ -149,7 +148,6 @@ Public Class InstallDialog
         Dim fext As String = Nothing
         Dim Filter As String = Nothing
         Dim FileName As String = Nothing
-        Dim Marker As Integer = 0
         With SelectCourse
             'Set the display filter.
             Filter = Filter & "All Files (*.myzip, *.tcx, *.zip, *.tcr, *.tcl)|*.tcx;*.zip;*.myZip;*.tcr;*.tcl"
@@ -317,7 +315,6 @@ Public Class InstallDialog
         ' is unpacked are never unzipped.
         Dim Clist As Array = ReturnFiles(ArvFolder, "*.zip")
         Dim Clist2 As Array = ReturnFiles(ArvFolder, "*.tcx")
-        Dim Llist As Array = Nothing
         Dim i2 As Integer
         Dim numtcx As Integer
         'Set the status text.
