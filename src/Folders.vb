@@ -202,24 +202,24 @@ Public Class Folders
     ''' when nothing matches, so callers must handle both.
     ''' </summary>
     Public Shared Function ReturnFiles(ByVal path As String, ByVal Wildcard As String) As System.Array
+        Dim FileList As System.Array = Nothing
+
+        If Exists(path) Then
+            FileList = Directory.GetFiles(path, Wildcard, System.IO.SearchOption.AllDirectories)
+
+        End If
+
+        Return FileList
+    End Function
+    Public Shared Function GetFolders(ByVal path As String) As System.Array
         Dim FolderList As System.Array = Nothing
 
         If Exists(path) Then
-            FolderList = Directory.GetFiles(path, Wildcard, System.IO.SearchOption.AllDirectories)
+            FolderList = Directory.GetDirectories(path)
 
         End If
 
         Return FolderList
-    End Function
-    Public Shared Function GetFolders(ByVal path As String) As System.Array
-        Dim Folders As System.Array = Nothing
-
-        If Exists(path) Then
-            Folders = Directory.GetDirectories(path)
-
-        End If
-
-        Return Folders
     End Function
     ''' <summary>
     ''' Failures are swallowed, so callers must check with Exists afterwards.
